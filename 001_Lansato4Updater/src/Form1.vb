@@ -105,7 +105,10 @@ Public Class Form1
 
             Dim fz As New ICSharpCode.SharpZipLib.Zip.FastZip
 
-            fz.ExtractZip(Application.StartupPath & "\\activex.zip", System.Environment.SystemDirectory, "")
+            Dim SystemDirectory As String = Space(260)
+            Dim Length As Integer = GetSystemDirectory(SystemDirectory, 260)
+            SystemDirectory = SystemDirectory.Substring(0, Length)
+            fz.ExtractZip(Application.StartupPath & "\\activex.zip", SystemDirectory, "")
             File.Delete(Application.StartupPath & "\activex.zip")
 
             Status.Text = "Mise à jour terminée!"

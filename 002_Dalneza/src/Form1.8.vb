@@ -15,6 +15,73 @@ Imports System.Xml.Serialization
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+#Region "Relais"
+
+    ''' <summary>
+    ''' Sends an I/O request to the current camera's video server, with the conf's login, and gives
+    ''' back its answer.
+    ''' </summary>
+    Private Function PortRequest(ByVal query As String) As String
+        Dim cl As New System.Net.WebClient
+        cl.Credentials = New System.Net.NetworkCredential(Login, Pass)
+        Return cl.DownloadString("http://" & Endpoint(CamNr) & ":" & WebPort(CamNr) & "/axis-cgi/io/port.cgi?" & query)
+    End Function
+
+    Public Sub OpenportOne()
+        PortRequest("action=" & Uri.EscapeDataString("1:/"))
+        PortOne = True
+        Relais1Btn.Image = My.Resources.r1_
+    End Sub
+
+    Public Sub CloseportOne()
+        PortRequest("action=" & Uri.EscapeDataString("1:\"))
+        PortOne = False
+        Relais1Btn.Image = My.Resources.r1
+    End Sub
+
+    ''' <summary>
+    ''' One pulse of 500 ms on output 1; its state afterwards is unchanged.
+    ''' </summary>
+    Public Sub CloseOpenportOne()
+        PortRequest("action=" & Uri.EscapeDataString("1:/500\"))
+    End Sub
+
+    Public Sub OpenportTwo()
+        PortRequest("action=" & Uri.EscapeDataString("2:/"))
+        PortTwo = True
+        Relais2Btn.Image = My.Resources.r2_
+    End Sub
+
+    Public Sub CloseportTwo()
+        PortRequest("action=" & Uri.EscapeDataString("2:\"))
+        PortTwo = False
+        Relais2Btn.Image = My.Resources.r2
+    End Sub
+
+    Public Sub CloseOpenportTwo()
+        PortRequest("action=" & Uri.EscapeDataString("2:/500\"))
+    End Sub
+
+    ''' <summary>
+    ''' Reads output 1's state into PortOne. Called when the stream starts, outside any Try, so a
+    ''' server that doesn't answer leaves PortOne as it was.
+    ''' </summary>
+    Public Sub GetportOne()
+        Try
+            PortOne = PortRequest("checkoutput=1").Trim() = "output1=active"
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The "Eclairage Auto" setting: whether the light is switched when a camera connects.
+    ''' </summary>
+    Public Function ShouldCutLight() As Boolean
+        Return LoadReg("EclairageAuto", "True")
+    End Function
+
+#End Region
+
 End Class
 
 ''' <summary>

@@ -1,0 +1,60 @@
+''' <summary>
+''' What the tests share: the stand-in server started once in this process, with its data folder and
+''' the proxy that leads the programs' web requests to it, and a pump for the forms' events.
+''' </summary>
+Public Module Helpers
+
+    Public Const ProxyPort As Integer = 18079
+    Private _data As String
+
+    ''' <summary>
+    ''' The stand-in's data folder; the first call starts it, and the programs' WebClients then
+    ''' reach it through the default proxy, as they do through http_proxy when a user runs them.
+    ''' </summary>
+    Public Function StandInData() As String
+        If _data Is Nothing Then
+            _data = Path.Combine(Path.GetTempPath(), "standin-" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(Path.Combine(_data, "accounts"))
+            StubServer.StubServer.Start(ProxyPort, _data, New String() {Path.Combine(Application.StartupPath, "..", "tests", "data", "cameras.in5")})
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & ProxyPort)
+        End If
+        Return _data
+    End Function
+
+    ''' <summary>
+    ''' Runs the forms' events until the condition holds or the time runs out; gives the condition.
+    ''' </summary>
+    Public Function PumpUntil(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 10) As Boolean
+        Dim limit As Date = Date.Now.AddSeconds(seconds)
+        Do Until condition() OrElse Date.Now > limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return condition()
+    End Function
+
+    ''' <summary>
+    ''' Calls act, during which a modal dialog is expected; answer is called on that dialog (the
+    ''' first modal form that opens) and must close it. Gives the dialog's title.
+    ''' </summary>
+    Public Function WithDialog(ByVal act As Action, ByVal answer As Action(Of Form)) As String
+        Dim title As String = Nothing
+        Dim known As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim watch As New Timer With {.Interval = 50}
+        AddHandler watch.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If Not known.Contains(f) AndAlso f.Modal Then
+                                           watch.Stop()
+                                           title = f.Text
+                                           answer(f)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        watch.Start()
+        act()
+        watch.Stop()
+        Return title
+    End Function
+
+End Module

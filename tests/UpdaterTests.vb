@@ -1,0 +1,82 @@
+Imports Lansato4Updater
+
+''' <summary>
+''' The updater (U1, U2) against the update server stand-in, through its Form1 as the program runs
+''' it: Load, the "Installer !" button and the download events.
+''' </summary>
+Public Class UpdaterTests
+
+    Private ReadOnly Served As String = Path.Combine(StandInData(), "support.eltavik.example", "upd", "dalneza")
+
+    Private Function Started(ByVal offered As String) As Form1
+        Directory.CreateDirectory(Served)
+        File.Delete(Path.Combine(Served, "index"))
+        If offered IsNot Nothing Then File.WriteAllText(Path.Combine(Served, "index"), offered)
+        Dim updater As New Form1
+        updater.Show()
+        Return updater
+    End Function
+
+    <Theory>
+    <InlineData("9.0.0.0", "Vous pouvez installer la mise à jour...")>
+    <InlineData("5.0.0.0", "Dalneza est à jour!")>
+    <InlineData("1.0.0.0", "Votre version est supérieure... Veinard!")>
+    <InlineData(Nothing, "Problème critique / Pas d'internet...")>
+    Public Sub U1_StartShowsBothVersionsAndTheirStatus(ByVal offered As String, ByVal status As String)
+        Using updater As Form1 = Started(offered)
+            Assert.Equal(FileVersionInfo.GetVersionInfo(Path.Combine(Application.StartupPath, "Lansato 5.exe")).FileVersion, updater.verinst.Text)
+            Assert.Equal("5.0.0.0", updater.verinst.Text)
+            Assert.Equal(If(offered, ""), updater.verdispo.Text)
+            Assert.Equal(status, updater.Status.Text)
+            Assert.Equal(offered IsNot Nothing, updater.install.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub U2_InstallUnpacksBothZipsAndShowsTheNewVersion()
+        Dim made As String = Path.Combine(StandInData(), "zips")
+        Directory.CreateDirectory(Path.Combine(made, "update"))
+        Directory.CreateDirectory(Path.Combine(made, "activex"))
+        File.WriteAllText(Path.Combine(made, "update", "u2-update.txt"), "update")
+        File.WriteAllText(Path.Combine(made, "activex", "u2-activex.txt"), "activex")
+        Dim fz As New ICSharpCode.SharpZipLib.Zip.FastZip
+        fz.CreateZip(Path.Combine(Served, "update.zip"), Path.Combine(made, "update"), False, "")
+        fz.CreateZip(Path.Combine(Served, "activex.zip"), Path.Combine(made, "activex"), False, "")
+        Using updater As Form1 = Started("9.0.0.0")
+            Try
+                updater.install.PerformClick()
+                Assert.False(updater.Quit.Enabled)
+                Assert.True(PumpUntil(Function() updater.Status.Text = "Mise à jour terminée!"), updater.Status.Text)
+                Assert.Equal(100, updater.Progress.Value)
+                Assert.True(updater.Quit.Enabled)
+                Assert.Equal("update", File.ReadAllText(Path.Combine(Application.StartupPath, "u2-update.txt")))
+                ' The system folder is the one of the kernel32 stand-in: bin/.
+                Assert.Equal("activex", File.ReadAllText(Path.Combine(Application.StartupPath, "u2-activex.txt")))
+                Assert.False(File.Exists(Path.Combine(Application.StartupPath, "update.zip")))
+                Assert.False(File.Exists(Path.Combine(Application.StartupPath, "activex.zip")))
+            Finally
+                File.Delete(Path.Combine(Application.StartupPath, "u2-update.txt"))
+                File.Delete(Path.Combine(Application.StartupPath, "u2-activex.txt"))
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub U2_InstallIsRefusedWhileDalnezaRuns()
+        ' A process named "Lansato 5", as Dalneza's is.
+        Dim named As String = Path.Combine(StandInData(), "Lansato 5")
+        File.Copy("/bin/sleep", named, True)
+        Using running As Process = Process.Start(named, "30"), updater As Form1 = Started("9.0.0.0")
+            Try
+                Dim dialog As String = WithDialog(Sub() updater.install.PerformClick(), Sub(box) box.Close())
+                Assert.NotNull(dialog)
+                Assert.True(updater.install.Enabled)
+                Assert.True(updater.Quit.Enabled)
+                Assert.Equal("Vous pouvez installer la mise à jour...", updater.Status.Text)
+            Finally
+                running.Kill()
+            End Try
+        End Using
+    End Sub
+
+End Class
