@@ -15,7 +15,7 @@ Public Module Helpers
         If _data Is Nothing Then
             _data = Path.Combine(Path.GetTempPath(), "standin-" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(Path.Combine(_data, "accounts"))
-            StubServer.StubServer.Start(ProxyPort, _data, New String() {Path.Combine(Application.StartupPath, "..", "tests", "data", "cameras.in5")})
+            StubServer.StubServer.Start(ProxyPort, _data, New String() {Path.Combine(Application.StartupPath, "..", "stubs", "StubServer", "sample", "accounts", "demo.in5")})
             Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & ProxyPort)
         End If
         Return _data

@@ -16,7 +16,7 @@ Partial Public Class Form1
 
 #End Region
 
-    Public Sub mybasegotfocus()
+    Public Sub mybasegotfocus() Handles Me.Activated
         findconf.Hide()
     End Sub
 

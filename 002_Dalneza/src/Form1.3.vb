@@ -192,16 +192,16 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Demarrage()
-        findconf.Visible = False
-        findconf.Show()
-
+    Private Sub Demarrage() Handles Me.Load
         VersionLabel.Text = "v" & My.Application.Info.Version.ToString & " "
         BackCamChecker.WorkerSupportsCancellation = True
         If Not System.IO.Directory.Exists(Application.StartupPath & "\Enregistrements") Then IO.Directory.CreateDirectory(Application.StartupPath & "\Enregistrements")
         If Not System.IO.Directory.Exists(Application.StartupPath & "\Photos") Then IO.Directory.CreateDirectory(Application.StartupPath & "\Photos")
         If Not System.IO.Directory.Exists(Application.StartupPath & "\Confs") Then IO.Directory.CreateDirectory(Application.StartupPath & "\Confs")
         FileSystemWatch.Path = Application.StartupPath & "\Confs"
+        ' The popup lists the Confs folder as soon as it shows, so it is shown once the folder exists.
+        findconf.Visible = False
+        findconf.Show()
 
         Dim iPipeForce As Integer = 0
         ' The registry flag picks 4096 or 0 for both players, so they always use the same renderer
@@ -257,14 +257,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub AxisServ_Created()
+    Private Sub AxisServ_Created() Handles Me.Load
         ' CInt throws if the stored volume is not numeric.
         VolumeTrackBar.Value = CInt(LoadReg("Volume", "30"))
         SoundObject.AudioTransmitVolume = 0
         VolumeMicTrackBar.Value = CInt(LoadReg("VolumeMic", "30"))
         SetMute(CBool(LoadReg("Mute", "False")))
     End Sub
-    Private Sub AxisServPip_Created()
+    Private Sub AxisServPip_Created() Handles Me.Load
         ' The picture-in-picture player never transmits audio.
         AxisServPip.AudioTransmitMute = True
     End Sub

@@ -383,7 +383,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Public Sub FileSystem_Changed()
+    Public Sub FileSystem_Changed() Handles FileSystemWatch.Changed, FileSystemWatch.Created, FileSystemWatch.Deleted, FileSystemWatch.Renamed
 
         findconf.PopulateIdentifiant()
     End Sub

@@ -190,7 +190,7 @@ Partial Public Class Form1
         EventOnCamNr = 0 ' reinit event
     End Sub
 
-    Private Sub Form_Closing()
+    Private Sub Form_Closing() Handles Me.FormClosing
         ' Set before cancelling so CheckCamsAgain no longer restarts the worker.
         ShouldClose = True
         BackCamChecker.CancelAsync() ' cancel async worker
@@ -357,13 +357,35 @@ Partial Public Class Form1
         Localadress = AdressList.GetValue(0).ToString
         Shell("c:\program files\Internet Explorer\iexplore.exe http://" & Localadress.Substring(0, Localadress.LastIndexOf(".") + 1) & "1", AppWinStyle.NormalFocus)
     End Sub
-    Private Sub Download_Another_Identifiant()
+    Private Sub Download_Another_Identifiant() Handles DepuisInternetToolStripMenuItem1.Click
         UpdateMode = False
         ConfDownaloader.ShowDialog()
         findconf.PopulateIdentifiant()
         ' Setting SelectedIndex on an empty list would throw.
         If findconf.IdentifiantList.Items.Count > 0 Then
             findconf.IdentifiantList.SelectedIndex = 0
+        End If
+    End Sub
+
+    Private Sub Update_Identifiant() Handles MettreÀJourToolStripMenuItem1.Click
+        UpdateMode = True
+        ConfDownaloader.ShowDialog()
+        findconf.PopulateIdentifiant()
+    End Sub
+
+    Private Sub Import_Identifiant() Handles DepuisUnFichierToolStripMenuItem1.Click
+        Dim ofd As New OpenFileDialog
+        ofd.Filter = "Identifiant (*.in5)|*.in5"
+        If ofd.ShowDialog() = DialogResult.OK Then
+            IO.File.Copy(ofd.FileName, Application.StartupPath & "\Confs\" & IO.Path.GetFileName(ofd.FileName), True)
+            findconf.PopulateIdentifiant()
+        End If
+    End Sub
+
+    Private Sub Delete_Identifiant() Handles SupprimerToolStripMenuItem1.Click
+        If MsgBox("Supprimer l'identifiant " & findconf.IdentifiantList.SelectedItem & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            IO.File.Delete(Application.StartupPath & "\Confs\" & findconf.IdentifiantList.SelectedItem & ".in5")
+            findconf.PopulateIdentifiant()
         End If
     End Sub
 
