@@ -13,9 +13,20 @@ Public Module DalnezaHelpers
     ''' </summary>
     Public Sub MakeIdentifiant(ByVal fileName As String, ByVal nom As String)
         Directory.CreateDirectory(Confs)
-        File.WriteAllText(Path.Combine(Confs, fileName & ".in5"), "[GENERAL]" & vbCrLf & "Nom=" & nom & vbCrLf &
-            "Login=" & Convert.ToBase64String(New Byte(31) {}) & vbCrLf & "[LICENCES]" & vbCrLf &
-            "Dalneza=" & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("not the licence of this account.")) & vbCrLf)
+        File.WriteAllText(Path.Combine(Confs, fileName & ".in5"), IdentifiantText(nom))
+    End Sub
+
+    Public Function IdentifiantText(ByVal nom As String) As String
+        Return "[GENERAL]" & vbCrLf & "Nom=" & nom & vbCrLf & "Login=" & Convert.ToBase64String(New Byte(31) {}) & vbCrLf &
+            "[LICENCES]" & vbCrLf & "Dalneza=" & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("not the licence of this account.")) & vbCrLf
+    End Function
+
+    ''' <summary>
+    ''' Clicks the message box's button that gives result, as a user would.
+    ''' </summary>
+    Public Sub Answer(ByVal box As Form, ByVal result As DialogResult)
+        Dim buttons = box.Controls.OfType(Of Button)().Where(Function(b) b.DialogResult = result).ToList()
+        If buttons.Count = 0 Then box.DialogResult = result Else buttons(0).PerformClick()
     End Sub
 
     Public Sub SetReg(ByVal name As String, ByVal value As String)
@@ -30,7 +41,7 @@ Public Module DalnezaHelpers
     ''' Shows the main form (Load runs Demarrage); answer handles the dialog that opens during the
     ''' start: the licence message or the downloader. Gives that dialog's title.
     ''' </summary>
-    Public Function StartDalneza(Optional ByVal answer As Action(Of Form) = Nothing) As String
+    Public Function StartDalneza(Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
         Return WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.Show(), If(answer, Sub(f) f.Close()))
     End Function
 

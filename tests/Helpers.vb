@@ -34,27 +34,37 @@ Public Module Helpers
     End Function
 
     ''' <summary>
-    ''' Calls act, during which a modal dialog is expected; answer is called on that dialog (the
-    ''' first modal form that opens) and must close it. Gives the dialog's title.
+    ''' Calls act; every modal dialog that opens meanwhile is handed to answer, which must close it.
+    ''' Gives the dialogs' titles, in order.
     ''' </summary>
-    Public Function WithDialog(ByVal act As Action, ByVal answer As Action(Of Form)) As String
-        Dim title As String = Nothing
+    Public Function WithDialog(ByVal act As Action, ByVal answer As Action(Of Form)) As List(Of String)
+        Dim titles As New List(Of String)
         Dim known As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim watch As New Timer With {.Interval = 50}
         AddHandler watch.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If Not known.Contains(f) AndAlso f.Modal Then
-                                           watch.Stop()
-                                           title = f.Text
-                                           answer(f)
-                                           Exit For
+                                       If Not known.Contains(f) AndAlso f.Modal AndAlso f.Visible Then
+                                           known.Add(f)
+                                           titles.Add(f.Text)
+                                           f.BeginInvoke(Sub() answer(f))
                                        End If
                                    Next
                                End Sub
         watch.Start()
         act()
         watch.Stop()
-        Return title
+        Return titles
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's event as Windows Forms does, through its protected On... method.
+    ''' </summary>
+    Public Sub Raise(ByVal target As Control, ByVal onMethod As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(onMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {e})
+    End Sub
+
+    Public Function Press(Optional ByVal button As MouseButtons = MouseButtons.Left) As MouseEventArgs
+        Return New MouseEventArgs(button, 1, 5, 5, 0)
     End Function
 
 End Module

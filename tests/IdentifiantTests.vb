@@ -25,9 +25,9 @@ Public Class IdentifiantTests
         SetReg("Volume", "40")
         SetReg("VolumeMic", "20")
         SetReg("Mute", "True")
-        Dim message As String = StartDalneza()
+        Dim messages As List(Of String) = StartDalneza()
         Dim main = Dalneza.My.MyProject.Forms.Form1
-        Assert.NotNull(message)
+        Assert.Single(messages)
         For Each folder As String In {"Enregistrements", "Photos", "Confs"}
             Assert.True(Directory.Exists(Path.Combine(Application.StartupPath, folder)))
         Next
@@ -49,6 +49,197 @@ Public Class IdentifiantTests
                      End Sub)
         Assert.IsType(Of Dalneza.ConfDownaloader)(opened)
         Assert.Equal(0, Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub D2_TheBarOpensTheFilteredPopupAndASelectionLoadsTheConf()
+        MakeIdentifiant("alpha", "Alpha")
+        MakeIdentifiant("beta_hall", "Beta Hall")
+        StartDalneza()
+        Dim main = Dalneza.My.MyProject.Forms.Form1
+        Dim popup = Dalneza.My.MyProject.Forms.findconf
+        popup.Hide()
+        Raise(main.IdentifiantProgress, "OnMouseUp", Press())
+        Assert.True(popup.Visible)
+        popup.Search.Text = "BETA"
+        Assert.Equal(New Object() {"beta_hall"}, popup.IdentifiantList.Items.Cast(Of Object)().ToArray())
+        Dim messages = WithDialog(Sub() popup.IdentifiantList.SelectedIndex = 0, Sub(f) f.Close())
+        Assert.Single(messages)
+        Assert.False(popup.Visible)
+        Assert.Equal("Beta Hall", main.CurrentIdentifiant)
+        Assert.Equal("Beta hall - Camérail Dalneza", main.Text)
+        popup.Show()
+        ' Hidden with the list refilled, the popup selects its identifiant again, which loads it again.
+        Assert.Single(WithDialog(Sub() Raise(main, "OnActivated", EventArgs.Empty), Sub(f) f.Close()))
+        Assert.False(popup.Visible)
+        Assert.Equal("beta_hall", popup.IdentifiantList.SelectedItem)
+    End Sub
+
+    Private Function Download(ByVal login As String, ByVal pass As String, Optional ByVal replace As DialogResult = DialogResult.Yes) As String
+        Dim status As String = Nothing
+        WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.DepuisInternetToolStripMenuItem1.PerformClick(),
+                   Sub(f)
+                       Dim downloader = TryCast(f, Dalneza.ConfDownaloader)
+                       If downloader Is Nothing Then
+                           Answer(f, If(f.Controls.OfType(Of Button)().Count() = 2, replace, DialogResult.OK))
+                           Return
+                       End If
+                       downloader.IdentifiantText.Text = login
+                       downloader.PassText.Text = pass
+                       downloader.OK_Button.PerformClick()
+                       PumpUntil(Function() downloader.OK_Button.Enabled AndAlso downloader.Status.Text <> "Prêt...")
+                       status = downloader.Status.Text
+                       downloader.Close()
+                   End Sub)
+        Return status
+    End Function
+
+    Private Sub Serve(ByVal login As String, ByVal pass As String, ByVal nom As String)
+        File.WriteAllText(Path.Combine(Accounts, login & ".pass"), pass)
+        File.WriteAllText(Path.Combine(Accounts, login & ".in5"), IdentifiantText(nom))
+    End Sub
+
+    <Fact>
+    Public Sub D3_DownloadStoresTheIdentifiantUnderItsOwnName()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        Serve("gare", "s3cret", "Gare du Nord")
+        Assert.Equal("Gare_du_Nord.in5 Téléchargé!", Download("gare", "s3cret"))
+        Assert.Contains("Nom=Gare du Nord", File.ReadAllText(Path.Combine(Confs, "Gare_du_Nord.in5")))
+        Assert.Contains("Gare_du_Nord", Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Cast(Of String)())
+        Assert.False(File.Exists(Path.Combine(Confs, "NewConf.in5")))
+    End Sub
+
+    <Fact>
+    Public Sub D3_AWrongLoginIsSaidAndStoresNothing()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        Serve("gare", "s3cret", "Gare du Nord")
+        Assert.Equal("Identifiant ou Mot de passe éronés", Download("gare", "wrong"))
+        Assert.Equal({Path.Combine(Confs, "alpha.in5")}, Directory.GetFiles(Confs))
+    End Sub
+
+    <Theory>
+    <InlineData(DialogResult.Yes, "Nom=Gare du Nord")>
+    <InlineData(DialogResult.No, "Nom=Old")>
+    Public Sub D3_AnExistingFileIsReplacedOnlyWhenTheUserSaysYes(ByVal replace As DialogResult, ByVal kept As String)
+        MakeIdentifiant("Gare_du_Nord", "Old")
+        StartDalneza()
+        Serve("gare", "s3cret", "Gare du Nord")
+        Download("gare", "s3cret", replace)
+        Assert.Contains(kept, File.ReadAllText(Path.Combine(Confs, "Gare_du_Nord.in5")))
+    End Sub
+
+    <Fact>
+    Public Sub D3_HidePasswordTogglesTheMask()
+        Dim downloader As New Dalneza.ConfDownaloader
+        downloader.CheckBox1.Checked = True
+        Assert.Equal("*"c, downloader.PassText.PasswordChar)
+        downloader.CheckBox1.Checked = False
+        Assert.Equal(Chr(0), downloader.PassText.PasswordChar)
+    End Sub
+
+    <Fact>
+    Public Sub D4_UpdateDownloadsTheCurrentIdentifiantAgain()
+        MakeIdentifiant("Gare_du_Nord", "Old")
+        StartDalneza()
+        Serve("gare", "s3cret", "Gare du Nord")
+        Dim main = Dalneza.My.MyProject.Forms.Form1
+        main.Login = "gare"
+        main.Pass = "s3cret"
+        Dim status As String = Nothing
+        WithDialog(Sub() main.MettreÀJourToolStripMenuItem1.PerformClick(),
+                   Sub(f)
+                       Dim downloader = CType(f, Dalneza.ConfDownaloader)
+                       PumpUntil(Function() downloader.OK_Button.Enabled)
+                       status = downloader.Status.Text
+                       f.Close()
+                   End Sub)
+        Assert.Equal("Gare_du_Nord.in5 mis à jour!", status)
+        Assert.Contains("Nom=Gare du Nord", File.ReadAllText(Path.Combine(Confs, "Gare_du_Nord.in5")))
+    End Sub
+
+    <Fact>
+    Public Sub D5_ImportCopiesTheChosenFileIntoConfs()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        Dim chosen As String = Path.Combine(StandInData(), "imported.in5")
+        File.WriteAllText(chosen, "[GENERAL]" & vbCrLf & "Nom=Imported" & vbCrLf)
+        WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.DepuisUnFichierToolStripMenuItem1.PerformClick(),
+                   Sub(f)
+                       Dim name = f.Controls.Find("fileNameComboBox", True)
+                       Dim combo As Control = f.Controls.OfType(Of Control).SelectMany(Function(c) All(c)).First(Function(c) TypeOf c Is ComboBox AndAlso c.Visible AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
+                       combo.Text = chosen
+                       f.Controls.OfType(Of Control).SelectMany(Function(c) All(c)).OfType(Of Button)().First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Ouvrir")).PerformClick()
+                   End Sub)
+        Assert.Contains("Nom=Imported", File.ReadAllText(Path.Combine(Confs, "imported.in5")))
+        Assert.Contains("imported", Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Cast(Of String)())
+    End Sub
+
+    Private Function All(ByVal c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(child) All(child)))
+    End Function
+
+    <Theory>
+    <InlineData(DialogResult.Yes, False)>
+    <InlineData(DialogResult.No, True)>
+    Public Sub D6_DeleteRemovesTheSelectedIdentifiantAfterYes(ByVal said As DialogResult, ByVal stays As Boolean)
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.SupprimerToolStripMenuItem1.PerformClick(), Sub(f) Answer(f, said))
+        Assert.Equal(stays, File.Exists(Path.Combine(Confs, "alpha.in5")))
+        Assert.Equal(stays, Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Contains("alpha"))
+    End Sub
+
+    <Fact>
+    Public Sub D7_TheListFollowsTheConfsFolder()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        Dim list = Dalneza.My.MyProject.Forms.findconf.IdentifiantList
+        MakeIdentifiant("gamma", "Gamma")
+        Assert.True(PumpUntil(Function() list.Items.Contains("gamma")))
+        File.Delete(Path.Combine(Confs, "gamma.in5"))
+        Assert.True(PumpUntil(Function() Not list.Items.Contains("gamma")))
+    End Sub
+
+    <Fact>
+    Public Sub D20_ClosingSavesTheStateAndVirtualizeWipesTheConfs()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        Dim main = Dalneza.My.MyProject.Forms.Form1
+        main.VolumeTrackBar.Value = 70
+        main.VolumeMicTrackBar.Value = 15
+        main.SoundObject.Mute = True
+        File.WriteAllText(Path.Combine(Application.StartupPath, "virtualize"), "")
+        Try
+            main.Close()
+            ' Its Application.Exit leaves a quit message for the next modal loop: one here takes it.
+            WithDialog(Sub() Call New Form().ShowDialog(), Sub(f) f.Close())
+        Finally
+            File.Delete(Path.Combine(Application.StartupPath, "virtualize"))
+        End Try
+        Assert.Equal("alpha", GetReg("LastIdentifiant"))
+        Assert.Equal("70", GetReg("Volume"))
+        Assert.Equal("15", GetReg("VolumeMic"))
+        Assert.Equal("True", GetReg("Mute"))
+        Assert.Empty(Directory.GetFiles(Confs))
+    End Sub
+
+    <Fact>
+    Public Sub ReadConfGivesWhatWriteConfWroteAndNothingForAnAbsentKey()
+        Dim main As New Dalneza.Form1
+        Dim conf As String = Path.Combine(StandInData(), "rw.in5")
+        File.WriteAllText(conf, "[general]" & vbCrLf & "NOM=Gare" & vbCrLf & "[2]" & vbCrLf & "Ip=10.0.0.2" & vbCrLf)
+        Assert.True(main.WriteConf("2", "Mac", "AB-CD", conf))
+        Assert.True(main.WriteConf("3", "Nom", "Quai", conf))
+        Assert.True(main.WriteConf("GENERAL", "Nom", "Gare Nord", conf))
+        Assert.Equal("Gare Nord", main.ReadConf("GENERAL", "Nom", conf))
+        Assert.Equal("10.0.0.2", main.ReadConf("2", "Ip", conf))
+        Assert.Equal("AB-CD", main.ReadConf("2", "mac", conf))
+        Assert.Equal("Quai", main.ReadConf("3", "Nom", conf))
+        Assert.Equal("nothing", main.ReadConf("2", "Dns", conf))
+        Assert.Equal("nothing", main.ReadConf("9", "Nom", conf))
+        Assert.Equal("nothing", main.ReadConf("GENERAL", "Nom", Path.Combine(StandInData(), "absent.in5")))
     End Sub
 
 End Class

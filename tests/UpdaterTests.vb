@@ -68,8 +68,8 @@ Public Class UpdaterTests
         File.Copy("/bin/sleep", named, True)
         Using running As Process = Process.Start(named, "30"), updater As Form1 = Started("9.0.0.0")
             Try
-                Dim dialog As String = WithDialog(Sub() updater.install.PerformClick(), Sub(box) box.Close())
-                Assert.NotNull(dialog)
+                Dim dialogs As List(Of String) = WithDialog(Sub() updater.install.PerformClick(), Sub(box) box.Close())
+                Assert.Single(dialogs)
                 Assert.True(updater.install.Enabled)
                 Assert.True(updater.Quit.Enabled)
                 Assert.Equal("Vous pouvez installer la mise à jour...", updater.Status.Text)

@@ -198,7 +198,8 @@ Partial Public Class Form1
         If Not System.IO.Directory.Exists(Application.StartupPath & "\Enregistrements") Then IO.Directory.CreateDirectory(Application.StartupPath & "\Enregistrements")
         If Not System.IO.Directory.Exists(Application.StartupPath & "\Photos") Then IO.Directory.CreateDirectory(Application.StartupPath & "\Photos")
         If Not System.IO.Directory.Exists(Application.StartupPath & "\Confs") Then IO.Directory.CreateDirectory(Application.StartupPath & "\Confs")
-        FileSystemWatch.Path = Application.StartupPath & "\Confs"
+        ' The watcher hands its path to the system as it is, so it is built with the system's separator.
+        FileSystemWatch.Path = IO.Path.Combine(Application.StartupPath, "Confs")
         ' The popup lists the Confs folder as soon as it shows, so it is shown once the folder exists.
         findconf.Visible = False
         findconf.Show()

@@ -191,6 +191,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form_Closing() Handles Me.FormClosing
+        ' Application.Exit below closes this form again: the state is saved once.
+        If ShouldClose Then Exit Sub
         ' Set before cancelling so CheckCamsAgain no longer restarts the worker.
         ShouldClose = True
         BackCamChecker.CancelAsync() ' cancel async worker
