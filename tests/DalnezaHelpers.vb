@@ -49,14 +49,21 @@ Public Module DalnezaHelpers
     ''' Drops the forms without closing them (closing is D20's own test), the registry key and Confs.
     ''' </summary>
     Public Sub ResetDalneza()
+        DropForms()
+        My.Computer.Registry.CurrentUser.DeleteSubKeyTree(RegKey, False)
+        If Directory.Exists(Confs) Then Directory.Delete(Confs, True)
+    End Sub
+
+    ''' <summary>
+    ''' Drops the forms without closing them, so that the next start is a new one.
+    ''' </summary>
+    Public Sub DropForms()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Hide()
         Next
         Dalneza.My.MyProject.Forms.Form1 = Nothing
         Dalneza.My.MyProject.Forms.findconf = Nothing
         Dalneza.My.MyProject.Forms.ConfDownaloader = Nothing
-        My.Computer.Registry.CurrentUser.DeleteSubKeyTree(RegKey, False)
-        If Directory.Exists(Confs) Then Directory.Delete(Confs, True)
     End Sub
 
 End Module

@@ -23,9 +23,11 @@ Public Class Diagnostic
         End Try
         ListDiag.Items.Add("Connection Internet visible: " & txtinternet)
         DiagProgress.Value = 15
+        ' The local network of the router and the wifi terminals, "192.168.1." unless set otherwise.
+        Dim reseau As String = Form1.LoadReg("ReseauLocal", "192.168.1.")
         Dim txtrouteur As String = "NON"
         Try
-            If My.Computer.Network.Ping("192.168.1.1") Then txtrouteur = "OUI"
+            If My.Computer.Network.Ping(reseau & "1") Then txtrouteur = "OUI"
         Catch ex As Exception
 
         End Try
@@ -33,37 +35,37 @@ Public Class Diagnostic
         DiagProgress.Value = 20
         Dim txtwifi As String = "Bornes Wifi EXT Visibles: "
         Try
-            If My.Computer.Network.Ping("192.168.1.116") Then txtwifi &= "116"
+            If My.Computer.Network.Ping(reseau & "116") Then txtwifi &= "116"
         Catch ex As Exception
 
         End Try
         DiagProgress.Value = 30
         Try
-            If My.Computer.Network.Ping("192.168.1.117") Then txtwifi &= ",117"
+            If My.Computer.Network.Ping(reseau & "117") Then txtwifi &= ",117"
         Catch ex As Exception
 
         End Try
         DiagProgress.Value = 40
         Try
-            If My.Computer.Network.Ping("192.168.1.118") Then txtwifi &= ",118"
+            If My.Computer.Network.Ping(reseau & "118") Then txtwifi &= ",118"
         Catch ex As Exception
 
         End Try
         DiagProgress.Value = 50
         Try
-            If My.Computer.Network.Ping("192.168.1.151") Then txtwifi &= ",151"
+            If My.Computer.Network.Ping(reseau & "151") Then txtwifi &= ",151"
         Catch ex As Exception
 
         End Try
         DiagProgress.Value = 60
         Try
-            If My.Computer.Network.Ping("192.168.1.152") Then txtwifi &= ",152"
+            If My.Computer.Network.Ping(reseau & "152") Then txtwifi &= ",152"
         Catch ex As Exception
 
         End Try
         DiagProgress.Value = 70
         Try
-            If My.Computer.Network.Ping("192.168.1.153") Then txtwifi &= ",153"
+            If My.Computer.Network.Ping(reseau & "153") Then txtwifi &= ",153"
         Catch ex As Exception
 
         End Try

@@ -262,7 +262,7 @@ Partial Public Class Form1
 
 
 
-    Private Sub Configuration_Click()
+    Private Sub Configuration_Click() Handles ConfigurationToolStripMenuItem.Click
         Config.Show()
     End Sub
 
@@ -454,11 +454,11 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub MenuEtoile_MD()
+    Private Sub MenuEtoile_MD() Handles MenuEtoile.MouseDown
         MenuEtoile.Image = My.Resources.menustar_i
     End Sub
 
-    Private Sub MenuEtoile_MU()
+    Private Sub MenuEtoile_MU() Handles MenuEtoile.MouseUp
         MenuEtoile.Image = My.Resources.menustar
         ' Subtracting the menu width right-aligns the menu with the star button.
         ContextMenuEtoile.Show(Me.Location.X + Controleur.Location.X + MenuEtoile.Location.X - ContextMenuEtoile.Width + 6, Me.Location.Y + Controleur.Location.Y + MenuEtoile.Location.Y + 58)

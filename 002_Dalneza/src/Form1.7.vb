@@ -336,7 +336,7 @@ Partial Public Class Form1
         Application.Exit()
     End Sub
 
-    Private Sub AfficherLaConfToolStripMenuItem_Click()
+    Private Sub AfficherLaConfToolStripMenuItem_Click() Handles AfficherLaConfToolStripMenuItem.Click
         ConfMaker.ShowDialog()
     End Sub
 
@@ -347,6 +347,41 @@ Partial Public Class Form1
         Else
             AfficherLaConfToolStripMenuItem.Visible = False
         End If
+    End Sub
+
+    Private Sub Autoconnect_CheckedChanged() Handles AutoconnectToolStripMenuItem.CheckedChanged
+        SaveReg("AutoConnectActif", AutoconnectToolStripMenuItem.Checked)
+    End Sub
+
+    Private Sub SauverLetatActuel_Click() Handles SauverLétatActuelToolStripMenuItem.Click
+        SaveReg("AutoConnectIdentifiant", findconf.IdentifiantList.SelectedItem)
+        SaveReg("AutoConnectCamNr", CamNr)
+    End Sub
+
+    Private Sub EclairageAuto_Click() Handles EclairageAutoToolStripMenuItem.Click
+        EclairageAutoToolStripMenuItem.Checked = StateInverter(EclairageAutoToolStripMenuItem.Checked)
+        SaveReg("EclairageAuto", EclairageAutoToolStripMenuItem.Checked)
+    End Sub
+
+    Private Sub Diagnostic_Click() Handles DiagnosticRéseauToolStripMenuItem.Click, Diag_btn.MouseUp
+        Diag_btn.Image = My.Resources.diag
+        Diagnostic.ShowDialog()
+    End Sub
+
+    Private Sub Diag_btn_MD() Handles Diag_btn.MouseDown
+        Diag_btn.Image = My.Resources.diag_i
+    End Sub
+
+    Private Sub Manuel_Click() Handles ManuelToolStripMenuItem.Click
+        Shell("c:\program files\Internet Explorer\iexplore.exe http://www.support-vendor.example/support/manuel", AppWinStyle.NormalFocus)
+    End Sub
+
+    Private Sub Support_Click() Handles SupportToolStripMenuItem.Click
+        Shell("c:\program files\Internet Explorer\iexplore.exe http://www.support-vendor.example/support/", AppWinStyle.NormalFocus)
+    End Sub
+
+    Private Sub PriseEnMain_Click() Handles PriseEnMainÀDistanceToolStripMenuItem.Click
+        Shell("c:\program files\Internet Explorer\iexplore.exe http://www.support-vendor.example/support/assistance", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub ViaUpnpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViaUpnpToolStripMenuItem.Click

@@ -203,6 +203,13 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property diag_i() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("diag_i", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
         Friend ReadOnly Property droite() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("droite", resourceCulture)
@@ -476,6 +483,13 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property perf_i() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("perf_i", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
         Friend ReadOnly Property photo() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("photo", resourceCulture)
@@ -520,6 +534,13 @@ Namespace My.Resources
         Friend ReadOnly Property qual() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("qual", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property qual_i() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("qual_i", resourceCulture)
                 Return CType(obj, System.Drawing.Bitmap)
             End Get
         End Property
