@@ -22,12 +22,12 @@ Partial Public Class Form1
 
 #Region "Fonctions Globales"
 
-    Public Sub trackbarselected()
+    Public Sub trackbarselected() Handles VolumeTrackBar.Enter, VolumeMicTrackBar.Enter, DebitVideoTrackBar.Enter
         ReGetFocusTimer.Interval = 500
         ReGetFocusTimer.Enabled = 1
     End Sub
 
-    Public Sub GiveFocusToForm()
+    Public Sub GiveFocusToForm() Handles ReGetFocusTimer.Tick
         ReGetFocusTimer.Enabled = 0
         HautBtn.Focus()
     End Sub

@@ -41,7 +41,7 @@ Partial Public Class Form1
     ''' Pan buttons send Start on press and the matching Halt on release, so the camera moves only
     ''' while the button is held. Command failures are swallowed after the image is swapped.
     ''' </summary>
-    Private Sub HautGaucheBtn_MouseDown()
+    Private Sub HautGaucheBtn_MouseDown() Handles HautGaucheBtn.MouseDown
         HautGaucheBtn.Image = My.Resources.diag_haut_gauche_
         Try
             EltavikPtzr.UpLeftStart(Vx(SendPtzrToCam()))
@@ -49,7 +49,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub HautGaucheBtn_MouseUp()
+    Private Sub HautGaucheBtn_MouseUp() Handles HautGaucheBtn.MouseUp
         HautGaucheBtn.Image = My.Resources.diag_haut_gauche
         Try
             EltavikPtzr.UpLeftHalt(Vx(SendPtzrToCam()))
@@ -57,7 +57,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub HautDroiteBtn_MouseDown()
+    Private Sub HautDroiteBtn_MouseDown() Handles HautDroiteBtn.MouseDown
         HautDroiteBtn.Image = My.Resources.diag_haut_droite_
         Try
             EltavikPtzr.UpRightStart(Vx(SendPtzrToCam()))
@@ -65,7 +65,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub HautDroiteBtn_MouseUp()
+    Private Sub HautDroiteBtn_MouseUp() Handles HautDroiteBtn.MouseUp
         HautDroiteBtn.Image = My.Resources.diag_haut_droite
         Try
             EltavikPtzr.UpRightHalt(Vx(SendPtzrToCam()))
@@ -73,7 +73,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub BasGaucheBtn_MouseDown()
+    Private Sub BasGaucheBtn_MouseDown() Handles BasGaucheBtn.MouseDown
         BasGaucheBtn.Image = My.Resources.diag_bas_gauche_
         Try
             EltavikPtzr.DownLeftStart(Vx(SendPtzrToCam()))
@@ -81,7 +81,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub BasGaucheBtn_MouseUp()
+    Private Sub BasGaucheBtn_MouseUp() Handles BasGaucheBtn.MouseUp
         BasGaucheBtn.Image = My.Resources.diag_bas_gauche
         Try
             EltavikPtzr.DownLeftHalt(Vx(SendPtzrToCam()))
@@ -89,7 +89,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub BasDroiteBtn_MouseDown()
+    Private Sub BasDroiteBtn_MouseDown() Handles BasDroiteBtn.MouseDown
         BasDroiteBtn.Image = My.Resources.diag_bas_droite_
         Try
             EltavikPtzr.DownRightStart(Vx(SendPtzrToCam()))
@@ -97,7 +97,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub BasDroiteBtn_MouseUp()
+    Private Sub BasDroiteBtn_MouseUp() Handles BasDroiteBtn.MouseUp
         BasDroiteBtn.Image = My.Resources.diag_bas_droite
         Try
             EltavikPtzr.DownRightHalt(Vx(SendPtzrToCam()))
@@ -105,7 +105,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub HautBtn_MouseDown()
+    Private Sub HautBtn_MouseDown() Handles HautBtn.MouseDown
         HautBtn.Image = My.Resources.haut_
         Try
             EltavikPtzr.UpStart(Vx(SendPtzrToCam()))
@@ -113,7 +113,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub HautBtn_MouseUp()
+    Private Sub HautBtn_MouseUp() Handles HautBtn.MouseUp
         HautBtn.Image = My.Resources.haut
         Try
             EltavikPtzr.UpHalt(Vx(SendPtzrToCam()))
@@ -121,7 +121,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub BasBtn_MouseDown()
+    Private Sub BasBtn_MouseDown() Handles BasBtn.MouseDown
         BasBtn.Image = My.Resources.bas_
         Try
             EltavikPtzr.DownStart(Vx(SendPtzrToCam()))
@@ -129,7 +129,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub BasBtn_MouseUp()
+    Private Sub BasBtn_MouseUp() Handles BasBtn.MouseUp
         BasBtn.Image = My.Resources.bas
         Try
             EltavikPtzr.DownHalt(Vx(SendPtzrToCam()))
@@ -137,7 +137,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub GaucheBtn_MouseDown()
+    Private Sub GaucheBtn_MouseDown() Handles GaucheBtn.MouseDown
         GaucheBtn.Image = My.Resources.gauche_
         Try
             EltavikPtzr.LeftStart(Vx(SendPtzrToCam()))
@@ -145,7 +145,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub GaucheBtn_MouseUp()
+    Private Sub GaucheBtn_MouseUp() Handles GaucheBtn.MouseUp
         GaucheBtn.Image = My.Resources.gauche
         Try
             EltavikPtzr.LeftHalt(Vx(SendPtzrToCam()))
@@ -153,7 +153,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub DroiteBtn_MouseDown()
+    Private Sub DroiteBtn_MouseDown() Handles DroiteBtn.MouseDown
         DroiteBtn.Image = My.Resources.droite_
         Try
             EltavikPtzr.RightStart(Vx(SendPtzrToCam()))
@@ -161,7 +161,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub DroiteBtn_MouseUp()
+    Private Sub DroiteBtn_MouseUp() Handles DroiteBtn.MouseUp
         DroiteBtn.Image = My.Resources.droite
         Try
             EltavikPtzr.RightHalt(Vx(SendPtzrToCam()))
@@ -169,7 +169,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub relais1Btn_MouseDown()
+    Private Sub relais1Btn_MouseDown() Handles Relais1Btn.MouseDown
         Try
             ' Relay mode is compared case-insensitively. A missing entry, a CamNr out of range or
             ' an unknown mode leaves the button unchanged.
@@ -188,7 +188,7 @@ Partial Public Class Form1
     ''' "relais" toggles the port; "poussoir" and "cornactiv" call CloseOpenportOne instead, and
     ''' only those two restore the released image here.
     ''' </summary>
-    Private Sub relais1Btn_MouseUp()
+    Private Sub relais1Btn_MouseUp() Handles Relais1Btn.MouseUp
         Try
             If Relais(CamNr).ToLower = "relais" Then
                 If PortOne = True Then
@@ -207,7 +207,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub relais2Btn_MouseDown()
+    Private Sub relais2Btn_MouseDown() Handles Relais2Btn.MouseDown
         Try
             If Relais(CamNr).ToLower = "relais" Then
                 Relais2Btn.Image = My.Resources.r2_
@@ -223,7 +223,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same mode rules as relay one, applied to port two.
     ''' </summary>
-    Private Sub relais2Btn_MouseUp()
+    Private Sub relais2Btn_MouseUp() Handles Relais2Btn.MouseUp
         Try
             If Relais(CamNr).ToLower = "relais" Then
                 If PortTwo = True Then
@@ -242,7 +242,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ampouleBtn_MouseDown()
+    Private Sub ampouleBtn_MouseDown() Handles AmpouleBtn.MouseDown
         AmpouleBtn.Image = My.Resources.amp_
     End Sub
 
@@ -274,11 +274,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub autoBtn_MouseDown()
+    Private Sub autoBtn_MouseDown() Handles AutoBtn.MouseDown
         AutoBtn.Image = My.Resources.auto_
     End Sub
 
-    Private Sub autoBtn_MouseUp()
+    Private Sub autoBtn_MouseUp() Handles AutoBtn.MouseUp
         AutoBtn.Image = My.Resources._auto
         Try
             EltavikPtzr.Auto(Vx(SendPtzrToCam()))
@@ -286,7 +286,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ZplusBtn_MouseDown()
+    Private Sub ZplusBtn_MouseDown() Handles ZplusBtn.MouseDown
         ZplusBtn.Image = My.Resources.zplus_
         Try
             EltavikPtzr.ZoomPlusStart(Vx(SendPtzrToCam()))
@@ -294,7 +294,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ZplusBtn_MouseUp()
+    Private Sub ZplusBtn_MouseUp() Handles ZplusBtn.MouseUp
         ZplusBtn.Image = My.Resources.zplus
         Try
             EltavikPtzr.ZoomPlusHalt(Vx(SendPtzrToCam()))
@@ -302,7 +302,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ZmoinsBtn_MouseDown()
+    Private Sub ZmoinsBtn_MouseDown() Handles ZmoinsBtn.MouseDown
         ZmoinsBtn.Image = My.Resources.zmoins_
         Try
             EltavikPtzr.ZoomMoinsStart(Vx(SendPtzrToCam()))
@@ -310,7 +310,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ZmoinsBtn_MouseUp()
+    Private Sub ZmoinsBtn_MouseUp() Handles ZmoinsBtn.MouseUp
         ZmoinsBtn.Image = My.Resources.zmoins
         Try
             EltavikPtzr.ZoomMoinsHalt(Vx(SendPtzrToCam()))
@@ -318,7 +318,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub RailGaucheBtn_MouseDown()
+    Private Sub RailGaucheBtn_MouseDown() Handles RailGaucheBtn.MouseDown
         RailGaucheBtn.Image = My.Resources.railgauche_
     End Sub
 
@@ -326,7 +326,7 @@ Partial Public Class Form1
     ''' Rail commands are sent on release only, unlike pan and zoom; the press merely changes the
     ''' image.
     ''' </summary>
-    Private Sub RailGaucheBtn_MouseUp()
+    Private Sub RailGaucheBtn_MouseUp() Handles RailGaucheBtn.MouseUp
         RailGaucheBtn.Image = My.Resources.railgauche
         Try
             EltavikPtzr.RailLeft(Vx(SendPtzrToCam()))
@@ -334,11 +334,11 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub RailDroiteBtn_MouseDown()
+    Private Sub RailDroiteBtn_MouseDown() Handles RailDroiteBtn.MouseDown
         RailDroiteBtn.Image = My.Resources.raildroite_
     End Sub
 
-    Private Sub RailDroiteBtn_MouseUp()
+    Private Sub RailDroiteBtn_MouseUp() Handles RailDroiteBtn.MouseUp
         RailDroiteBtn.Image = My.Resources.raildroite
         Try
             EltavikPtzr.RailRight(Vx(SendPtzrToCam()))
@@ -346,11 +346,11 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub RailStopBtn_MouseDown()
+    Private Sub RailStopBtn_MouseDown() Handles RailStopBtn.MouseDown
         RailStopBtn.Image = My.Resources.railstop_
     End Sub
 
-    Private Sub RailStopBtn_MouseUp()
+    Private Sub RailStopBtn_MouseUp() Handles RailStopBtn.MouseUp
         RailStopBtn.Image = My.Resources.railstop
         Try
             EltavikPtzr.RailStop(Vx(SendPtzrToCam()))

@@ -142,11 +142,11 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Flip_Btn_MD()
+    Private Sub Flip_Btn_MD() Handles Flip_Btn.MouseDown
         Flip_Btn.Image = My.Resources.flip_i
     End Sub
 
-    Private Sub Flip_Btn_MU()
+    Private Sub Flip_Btn_MU() Handles Flip_Btn.MouseUp
         Flip_Btn.Image = My.Resources.flip
         Flipped = StateInverter(Flipped)
         ' The container brought to front last ends on top. Flipped puts the main container above

@@ -266,16 +266,16 @@ Partial Public Class Form1
         Config.Show()
     End Sub
 
-    Private Sub FlipBtn_Hover()
+    Private Sub FlipBtn_Hover() Handles Flip_Btn.MouseHover
         CommandeTip.SetToolTip(Flip_Btn, "Intervertir Plein Ecran & PiP")
     End Sub
 
-    Private Sub SlideRightBtn_Hover()
+    Private Sub SlideRightBtn_Hover() Handles SlideRight.MouseHover
         CommandeTip.SetToolTip(SlideRight, "Caméras suivantes")
     End Sub
 
 
-    Private Sub SlideLefttBtn_Hover()
+    Private Sub SlideLefttBtn_Hover() Handles SlideLeft.MouseHover
         CommandeTip.SetToolTip(SlideLeft, "Caméras précédentes")
     End Sub
 
@@ -297,65 +297,65 @@ Partial Public Class Form1
         CommandeTip.SetToolTip(VolumeMicTrackBar, "Volume Micro: " & VolumeMicTrackBar.Value & " %")
     End Sub
 
-    Private Sub Qual_Hover()
+    Private Sub Qual_Hover() Handles Qual.MouseHover
         CommandeTip.SetToolTip(Qual, "Qualité")
     End Sub
-    Private Sub Ferf_Hover()
+    Private Sub Ferf_Hover() Handles Perf.MouseHover
         CommandeTip.SetToolTip(Perf, "Fluidité")
     End Sub
 
-    Private Sub DroiteBtn_Hover()
+    Private Sub DroiteBtn_Hover() Handles DroiteBtn.MouseHover
         CommandeTip.SetToolTip(DroiteBtn, "Tourelle Droite")
     End Sub
-    Private Sub GaucheBtn_Hover()
+    Private Sub GaucheBtn_Hover() Handles GaucheBtn.MouseHover
         CommandeTip.SetToolTip(GaucheBtn, "Tourelle Gauche")
     End Sub
-    Private Sub HautBtn_Hover()
+    Private Sub HautBtn_Hover() Handles HautBtn.MouseHover
         CommandeTip.SetToolTip(HautBtn, "Tourelle Haut")
     End Sub
-    Private Sub BasBtn_Hover()
+    Private Sub BasBtn_Hover() Handles BasBtn.MouseHover
         CommandeTip.SetToolTip(BasBtn, "Tourelle Bas")
     End Sub
-    Private Sub BasDroiteBtn_Hover()
+    Private Sub BasDroiteBtn_Hover() Handles BasDroiteBtn.MouseHover
         CommandeTip.SetToolTip(BasDroiteBtn, "Tourelle Bas Droite")
     End Sub
-    Private Sub BasGaucheBtn_Hover()
+    Private Sub BasGaucheBtn_Hover() Handles BasGaucheBtn.MouseHover
         CommandeTip.SetToolTip(BasGaucheBtn, "Tourelle Bas Gauche")
     End Sub
 
-    Private Sub HautDroiteBtn_Hover()
+    Private Sub HautDroiteBtn_Hover() Handles HautDroiteBtn.MouseHover
         CommandeTip.SetToolTip(HautDroiteBtn, "Tourelle Haut Droite")
     End Sub
-    Private Sub HautGaucheBtn_Hover()
+    Private Sub HautGaucheBtn_Hover() Handles HautGaucheBtn.MouseHover
         CommandeTip.SetToolTip(HautGaucheBtn, "Tourelle Haut Gauche")
     End Sub
-    Private Sub RailGaucheBtn_Hover()
+    Private Sub RailGaucheBtn_Hover() Handles RailGaucheBtn.MouseHover
         CommandeTip.SetToolTip(RailGaucheBtn, "Rail Gauche")
     End Sub
 
-    Private Sub RailDroiteBtn_Hover()
+    Private Sub RailDroiteBtn_Hover() Handles RailDroiteBtn.MouseHover
         CommandeTip.SetToolTip(RailDroiteBtn, "Rail Droite")
     End Sub
 
-    Private Sub RailStopBtn_Hover()
+    Private Sub RailStopBtn_Hover() Handles RailStopBtn.MouseHover
         CommandeTip.SetToolTip(RailStopBtn, "Rail Stop")
     End Sub
 
-    Private Sub AutoBtn_Hover()
+    Private Sub AutoBtn_Hover() Handles AutoBtn.MouseHover
         CommandeTip.SetToolTip(AutoBtn, "Mode Auto")
     End Sub
 
-    Private Sub AmpouleBtn_Hover()
+    Private Sub AmpouleBtn_Hover() Handles AmpouleBtn.MouseHover
         CommandeTip.SetToolTip(AmpouleBtn, "Eclairage")
     End Sub
-    Private Sub parlerBtn_Hover()
+    Private Sub parlerBtn_Hover() Handles ParlerBtn.MouseHover
         CommandeTip.SetToolTip(ParlerBtn, "Parler")
     End Sub
 
-    Private Sub ZPlusBtn_Hover()
+    Private Sub ZPlusBtn_Hover() Handles ZplusBtn.MouseHover
         CommandeTip.SetToolTip(ZplusBtn, "Zoom Plus")
     End Sub
-    Private Sub ZMoinsBtn_Hover()
+    Private Sub ZMoinsBtn_Hover() Handles ZmoinsBtn.MouseHover
         CommandeTip.SetToolTip(ZmoinsBtn, "Zoom Moins")
     End Sub
 
@@ -370,11 +370,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub OpenCloseController_Hover()
+    Private Sub OpenCloseController_Hover() Handles OpenCloseController.MouseHover
         CommandeTip.SetToolTip(OpenCloseController, "Masquer les commandes")
     End Sub
 
-    Private Sub RatioLock_Hover()
+    Private Sub RatioLock_Hover() Handles RatioLock_Btn.MouseHover
         ' The tooltip offers the opposite of the current lock state.
         If RatioLock = True Then
             CommandeTip.SetToolTip(RatioLock_Btn, "Débloquer l'affichage proportionnel")
@@ -517,11 +517,11 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub OpenCloseController_Mousedown()
+    Private Sub OpenCloseController_Mousedown() Handles OpenCloseController.MouseDown
         OpenCloseController.Image = My.Resources.openclosectrl_
     End Sub
 
-    Private Sub OpenCloseController_Mouseup()
+    Private Sub OpenCloseController_Mouseup() Handles OpenCloseController.MouseUp
         OpenCloseController.Image = My.Resources.openclosectrl
         ' Undoes the 249 pixels added when the controls were shown. The window itself only narrows
         ' in the Normal state, since a maximized form keeps its size.
@@ -541,7 +541,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub RatioLock_MD()
+    Private Sub RatioLock_MD() Handles RatioLock_Btn.MouseDown
         If RatioLock = True Then
             RatioLock_Btn.Image = My.Resources.cad_closed_i
         Else
@@ -549,7 +549,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub RatioLock_MU()
+    Private Sub RatioLock_MU() Handles RatioLock_Btn.MouseUp
         ' The icon shows the state being switched to, so it is chosen from the old value before
         ' StateInverter flips it. meresize is called after the flip.
         If RatioLock = True Then
@@ -563,13 +563,13 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub PlayVid_MD()
+    Private Sub PlayVid_MD() Handles PlayVid.MouseDown
         PlayVid.Image = My.Resources.play_i
     End Sub
-    Private Sub PlayVid_MU()
+    Private Sub PlayVid_MU() Handles PlayVid.MouseUp
         PlayVid.Image = My.Resources.play
     End Sub
-    Private Sub Photo_MD()
+    Private Sub Photo_MD() Handles Photo.MouseDown
         Photo.Image = My.Resources.photo_i
     End Sub
 

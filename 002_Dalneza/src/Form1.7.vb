@@ -9,7 +9,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub Photo_MU()
+    Private Sub Photo_MU() Handles Photo.MouseUp
         Photo.Image = My.Resources.photo
         Try
             If LoadReg("SoundActivated", "True") Then
@@ -19,15 +19,15 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub RecVid_MD()
+    Private Sub RecVid_MD() Handles RecVid.MouseDown
         RecVid.Image = My.Resources.rec_i
     End Sub
 
-    Private Sub RecVid_MU()
+    Private Sub RecVid_MU() Handles RecVid.MouseUp
         RecVid.Image = My.Resources.rec
     End Sub
 
-    Private Sub SoundMD()
+    Private Sub SoundMD() Handles Sound.MouseDown
         If SoundObject.Mute Then
             Sound.Image = My.Resources.sound_mute_i
         Else
@@ -35,7 +35,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub SoundMU()
+    Private Sub SoundMU() Handles Sound.MouseUp
         SoundObject.Mute = StateInverter(SoundObject.Mute)
         If SoundObject.Mute Then
             Sound.Image = My.Resources.sound_mute
@@ -53,7 +53,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Pictures_MouseDown() ' drag a form borderless
+    Private Sub Pictures_MouseDown() Handles Me.MouseDown, VideoPanel.MouseDown, Controleur.MouseDown, BtnPanel.MouseDown, VersionLabel.MouseDown ' drag a form borderless
         ReleaseCapture()
         ' The value 2 is HTCAPTION, so Windows treats the press as a title-bar drag.
         ' ReleaseCapture must come first so the control gives up the mouse.
@@ -88,14 +88,14 @@ Partial Public Class Form1
         End If
 
     End Function
-    Private Sub ParlerBtn_MD()
+    Private Sub ParlerBtn_MD() Handles ParlerBtn.MouseDown
         SoundObject.AudioTransmitMute = False
         SoundObject.AudioTransmitURL = "http://" & Endpoint(SoundFromNr(CamNr)) & ":" & WebPort(SoundFromNr(CamNr)) & "/axis-cgi/audio/transmit.cgi"
         SoundObject.AudioTransmitVolume = VolumeMicTrackBar.Value
         SoundObject.AudioTransmitStart()
         ParlerBtn.Image = My.Resources.parler_i
     End Sub
-    Private Sub ParlerBtn_MU()
+    Private Sub ParlerBtn_MU() Handles ParlerBtn.MouseUp
         SoundObject.AudioTransmitMute = True
         SoundObject.AudioTransmitVolume = 0
         SoundObject.AudioTransmitStop()
@@ -118,7 +118,7 @@ Partial Public Class Form1
             Return False
         End Try
     End Function
-    Public Sub CheckCams()
+    Public Sub CheckCams() Handles BackCamChecker.DoWork
         Dim i As Integer = 1
         ' Cameras are numbered from 1, and the scan stops at the first empty Ip, so configured
         ' cameras must be consecutive.
@@ -159,7 +159,7 @@ Partial Public Class Form1
         CamStatus.RaiseEvents()
     End Sub
 
-    Public Sub CheckCamsAgain()
+    Public Sub CheckCamsAgain() Handles BackCamChecker.RunWorkerCompleted
         If Not ShouldClose Then
             BackCamChecker.RunWorkerAsync()
         End If
@@ -228,7 +228,7 @@ Partial Public Class Form1
         End If
         Application.Exit()
     End Sub
-    Public Sub RecBlinkInverter() ' blinking real quick and aware (2 states), and toogles faststud effect rec_blink
+    Public Sub RecBlinkInverter() Handles RecBlink.Tick ' blinking real quick and aware (2 states), and toogles faststud effect rec_blink
         ' The interval alternates between 1000 and 1001 only to remember which image is shown; the
         ' 1 ms difference marks the state.
         If RecBlink.Interval = 1000 Then
@@ -239,7 +239,7 @@ Partial Public Class Form1
             RecVid.Image = My.Resources.rec_square
         End If
     End Sub
-    Private Sub RecVid_Click()
+    Private Sub RecVid_Click() Handles RecVid.Click
         ' RecBlink.Enabled is the only record of whether a recording is running.
         If RecBlink.Enabled Then
             RecVid.Image = My.Resources.rec ' stop recording
@@ -280,7 +280,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Photo_Click()
+    Private Sub Photo_Click() Handles Photo.Click
         Dim dateheure As DateTime = Now
         Dim Heure As String, Minute As String, Mois As String, Jour As String
         If dateheure.Hour < 10 Then ' prepare showing date under 2 digit
@@ -330,6 +330,41 @@ Partial Public Class Form1
     Private Sub PlayVid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlayVid.Click
         sender.enabled = True
         PlayContext.Show(sender, 2, 2)
+    End Sub
+
+    Private Sub LireUnEnregistrement_Click() Handles LireUnEnregistrementToolStripMenuItem.Click
+        OpenWithViewer(LoadReg("DossierEnreg", Application.StartupPath & "\Enregistrements"))
+    End Sub
+
+    Private Sub AfficherUnePhoto_Click() Handles AfficherUnePhotoToolStripMenuItem.Click
+        OpenWithViewer(LoadReg("DossierPhoto", Application.StartupPath & "\Photos"))
+    End Sub
+
+    ''' <summary>
+    ''' Lets the user pick a file of the folder, then opens it with the system's viewer.
+    ''' </summary>
+    Private Sub OpenWithViewer(ByVal folder As String)
+        Dim ofd As New OpenFileDialog
+        ofd.InitialDirectory = folder
+        If ofd.ShowDialog() = DialogResult.OK Then Process.Start(ofd.FileName)
+    End Sub
+
+    Private Sub Perf_MD() Handles Perf.MouseDown
+        Perf.Image = My.Resources.perf_i
+    End Sub
+
+    Private Sub Perf_MU() Handles Perf.MouseUp
+        Perf.Image = My.Resources.perf
+        DebitVideoTrackBar.Value = Math.Max(DebitVideoTrackBar.MinValue, DebitVideoTrackBar.Value - DebitVideoTrackBar.ChangeLarge)
+    End Sub
+
+    Private Sub Qual_MD() Handles Qual.MouseDown
+        Qual.Image = My.Resources.qual_i
+    End Sub
+
+    Private Sub Qual_MU() Handles Qual.MouseUp
+        Qual.Image = My.Resources.qual
+        DebitVideoTrackBar.Value = Math.Min(DebitVideoTrackBar.MaxValue, DebitVideoTrackBar.Value + DebitVideoTrackBar.ChangeLarge)
     End Sub
 
     Private Sub QuitterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuitterToolStripMenuItem.Click
