@@ -111,8 +111,8 @@ Partial Public Class Form1
                                                                         System.Net.Sockets.ProtocolType.Tcp)
             Dim result As IAsyncResult = socket.BeginConnect(Addr, Portt, Nothing, Nothing)
 
-            ' Waits at most 500 ms for the connect attempt before reporting.
-            CheckPort = result.AsyncWaitHandle.WaitOne(500, True)
+            ' Waits at most 500 ms for the connect attempt; a refused one ends in time too, unconnected.
+            CheckPort = result.AsyncWaitHandle.WaitOne(500, True) AndAlso socket.Connected
 
         Catch ex As Exception
             Return False
