@@ -7,13 +7,15 @@ Public Class CameraTests
     Implements IDisposable
 
     Private ReadOnly Main As Dalneza.Form1
+    Private ReadOnly Before As New Dictionary(Of Integer, Integer)
 
     Public Sub New()
         ResetDalneza()
-        For Each log As String In Directory.GetFiles(StandInData(), "port-*.log")
-            File.Delete(log)
+        For Each port As Integer In {18081, 18082, 18084, 18085}
+            Before(port) = Lines(port).Length
         Next
-        MakeIdentifiant("alpha", "Alpha")
+        ' The camera dialogs find the file by the identifiant's name.
+        MakeIdentifiant("Alpha", "Alpha")
         StartDalneza()
         Main = Dalneza.My.MyProject.Forms.Form1
         Main.Login = "user"
@@ -69,9 +71,15 @@ Public Class CameraTests
     ''' What the stand-in recorded on a port: frames as hex, or I/O requests.
     ''' </summary>
     Private Function Received(ByVal port As Integer) As String()
+        Return Lines(port).Skip(Before(port)).Select(Function(l) l.Substring(13)).ToArray()
+    End Function
+
+    Private Function Lines(ByVal port As Integer) As String()
         Dim log As String = Path.Combine(StandInData(), "port-" & port & ".log")
         If Not File.Exists(log) Then Return New String() {}
-        Return File.ReadAllLines(log).Select(Function(l) l.Substring(13)).ToArray()
+        Using reader As New StreamReader(New FileStream(log, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Return reader.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
     End Function
 
     Private Function ReceivedWithin(ByVal port As Integer, ByVal expected As String()) As String()
@@ -165,6 +173,211 @@ Public Class CameraTests
         ClickOn(Main.AmpouleBtn)
         Assert.True(Main.PortOne)
         Assert.Equal({"?action=1:/500\", "?action=2:/500\", "?action=1:/"}, Received(18084))
+    End Sub
+
+    <Fact>
+    Public Sub D10_TileMenuDisconnectsWithoutCuttingAndShowsInPiP()
+        ClickOn(Tile(1))
+        ClickOn(Tile(2), MouseButtons.Right)
+        Assert.Equal(2, Main.ContextMenuCamNr)
+        Call_("ShowInPiP")
+        Assert.Equal(2, Main.CamNrPiP)
+        Assert.Equal(1027, Main.AxisServPip.Status)
+        Assert.StartsWith("axrtsp://127.0.0.1:18086/", Main.AxisServPip.MediaURL)
+        Assert.Equal({"010202410403", "0102F0020403", "0102F0020403"}, ReceivedWithin(18085, {"", "", ""}).OrderBy(Function(f) f))
+        Dim sent As Integer = ReceivedWithin(18082, {"", "", "", ""}).Length
+        ClickOn(Tile(1), MouseButtons.Right)
+        Call_("DecoWithoutCut")
+        Assert.Equal(0, Main.CamNr)
+        Assert.Equal(1, Main.AxisServ.Status)
+        Threading.Thread.Sleep(300)
+        Assert.Equal(sent, Received(18082).Length)
+    End Sub
+
+    <Fact>
+    Public Sub D10_CameraInfoShowsTheCameraAndWritesANewMacIntoTheConf()
+        SetReg("SALogin", "sa")
+        ClickOn(Tile(1), MouseButtons.Right)
+        Dim newMac As String = Convert.ToBase64String(Enumerable.Repeat(CByte(7), 32).ToArray())
+        Dim shown As String = Nothing
+        WithDialog(Sub() Call_("ShowCamInfo"),
+                   Sub(f)
+                       Dim info = CType(f, Dalneza.ShowCamInfo)
+                       shown = info.TypeCam.Text & "|" & info.PortCommandes.Text
+                       info.Mod_Btn.PerformClick()
+                       info.MacChange.Text = newMac
+                       info.OkBtn.PerformClick()
+                   End Sub)
+        Assert.Equal("Type: lansato|Port Commandes: 18082", shown)
+        Assert.Equal(newMac, Main.MacAdress(1))
+        Assert.Equal(newMac, Main.ReadConf("1", "Mac", Path.Combine(Confs, "Alpha.in5")))
+    End Sub
+
+    <Fact>
+    Public Sub D13_PerfQualAndTheSliderSetTheBandTheUrlAndRestartTheStream()
+        ClickOn(Tile(1))
+        Assert.Equal(4096, Main.DebitVideoTrackBar.Value)
+        ClickOn(Main.Perf)
+        Assert.Equal(3584, Main.DebitVideoTrackBar.Value)
+        Assert.Equal("LOCAL HD", Main.QualInfo.Text)
+        Assert.Equal("3584", GetReg("Alpha1"))
+        Assert.Equal(1, Main.AxisServ.Status)
+        Assert.True(PumpUntil(Function() Main.AxisServ.Status = 1027, 2))
+        ClickOn(Main.Qual)
+        ClickOn(Main.Qual)
+        Assert.Equal(4096, Main.DebitVideoTrackBar.Value)
+        Assert.Equal("MAX", Main.QualInfo.Text)
+        Main.DebitVideoTrackBar.Value = 700
+        Assert.Equal("ADSL", Main.QualInfo.Text)
+        Assert.Contains("resolution=2CIF&videomaxbitrate=700&fps=12&compression=10&priority=quality", Main.AxisServ.MediaURL)
+        Assert.Equal("Resolution: 2CIF / Debit Video: 700 kbs / Compression:10 / Ips: 12", Main.CommandeTip.GetToolTip(Main.DebitVideoTrackBar))
+    End Sub
+
+    <Fact>
+    Public Sub D14_APhotoIsSavedUnderADatedNumberedName()
+        ClickOn(Tile(1))
+        Raise(Main.Photo, "OnClick", EventArgs.Empty)
+        Raise(Main.Photo, "OnClick", EventArgs.Empty)
+        Dim photos = Directory.GetFiles(Path.Combine(Application.StartupPath, "Photos"), "Alpha_" & Date.Now.ToString("yyyy_MM_dd") & "-*.jpg").Select(Function(p) Path.GetFileName(p)).ToList()
+        Try
+            Assert.Contains(photos, Function(p) p.EndsWith("_1.jpg"))
+            Assert.Contains(photos, Function(p) p.EndsWith("_2.jpg") OrElse p.EndsWith("_1.jpg") AndAlso photos.Count = 2)
+        Finally
+            photos.ForEach(Sub(p) File.Delete(Path.Combine(Application.StartupPath, "Photos", p)))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub D15_RecordStartsABlinkingRecordingAndStopsIt()
+        Array.ForEach(Directory.GetFiles(Path.Combine(Application.StartupPath, "Enregistrements"), "Alpha_*.asf"), Sub(r) File.Delete(r))
+        ClickOn(Tile(1))
+        Raise(Main.RecVid, "OnClick", EventArgs.Empty)
+        Assert.True(Main.RecBlink.Enabled)
+        Dim recordings = Directory.GetFiles(Path.Combine(Application.StartupPath, "Enregistrements"), "Alpha_" & Date.Now.ToString("yyyy_MM_dd") & "-*.asf")
+        Try
+            Assert.Single(recordings)
+            Assert.True(PumpUntil(Function() Main.RecBlink.Interval = 1001, 2))
+            Raise(Main.RecVid, "OnClick", EventArgs.Empty)
+            Assert.False(Main.RecBlink.Enabled)
+        Finally
+            Array.ForEach(recordings, Sub(r) File.Delete(r))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub D16_PlaybackMenuOpensTheRecordingsFolder()
+        Dim recording As String = Path.Combine(Application.StartupPath, "Enregistrements", "d16-recording.asf")
+        File.WriteAllText(recording, "")
+        Dim listed As New List(Of String)
+        Try
+            WithDialog(Sub() Main.LireUnEnregistrementToolStripMenuItem.PerformClick(),
+                       Sub(f)
+                           For Each view As ListView In AllControls(f).OfType(Of ListView)()
+                               listed.AddRange(view.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                           Next
+                           f.Close()
+                       End Sub)
+        Finally
+            File.Delete(recording)
+        End Try
+        Assert.Contains("d16-recording.asf", listed)
+    End Sub
+
+    Private Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(child) AllControls(child)))
+    End Function
+
+    <Fact>
+    Public Sub D17_SoundMuteVolumesAndPushToTalkUseTheSoundCamera()
+        Main.SoundFromNr(1) = 2
+        ClickOn(Tile(1))
+        Assert.Equal("http://127.0.0.1:18084/axis-cgi/audio/receive.cgi", Main.SoundObject.AudioReceiveURL)
+        Assert.True(Main.SoundObject.AudioReceiving)
+        Dim muted As Boolean = Main.SoundObject.Mute
+        ClickOn(Main.Sound)
+        Assert.Equal(Not muted, Main.SoundObject.Mute)
+        Main.VolumeTrackBar.Value = 55
+        Assert.Equal(55, Main.SoundObject.Volume)
+        Main.VolumeMicTrackBar.Value = 35
+        Raise(Main.ParlerBtn, "OnMouseDown", Press())
+        Assert.True(Main.SoundObject.AudioTransmitting)
+        Assert.Equal(35, Main.SoundObject.AudioTransmitVolume)
+        Assert.Equal("http://127.0.0.1:18084/axis-cgi/audio/transmit.cgi", Main.SoundObject.AudioTransmitURL)
+        Raise(Main.ParlerBtn, "OnMouseUp", Press())
+        Assert.False(Main.SoundObject.AudioTransmitting)
+        Assert.True(Main.SoundObject.AudioTransmitMute)
+    End Sub
+
+    <Fact>
+    Public Sub D18_FlipFullScreenControlsRatioAndStrip()
+        ClickOn(Tile(1))
+        ClickOn(Tile(2), MouseButtons.Right)
+        Call_("ShowInPiP")
+        ClickOn(Main.Flip_Btn)
+        Assert.True(Main.Flipped)
+        Dim layers = Main.AxisContainer.Parent.Controls
+        Assert.True(layers.GetChildIndex(Main.AxisContainer) < layers.GetChildIndex(Main.AxisServPipContainer))
+        Raise(Main, "OnKeyUp", New KeyEventArgs(Keys.Space))
+        Assert.True(Main.AxisServ.FullScreen)
+        Raise(Main, "OnKeyUp", New KeyEventArgs(Keys.Escape))
+        Assert.False(Main.AxisServ.FullScreen)
+        ClickOn(Main.OpenCloseController)
+        Assert.Equal(0, Main.Controleur.Width)
+        Raise(Main.MaximizeButton, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 2, 20, 0))
+        Assert.Equal(249, Main.Controleur.Width)
+        ClickOn(Main.RatioLock_Btn)
+        Assert.False(Main.RatioLock)
+        For a As Integer = 3 To 5
+            AddCamera(a, "Cam" & a, "view", 18090 + a * 3, "relais")
+        Next
+        Dim x As Integer = Main.CamContainer.Location.X
+        Raise(Main.SlideRight, "OnClick", EventArgs.Empty)
+        Assert.Equal(x - 72, Main.CamContainer.Location.X)
+        Raise(Main.SlideLeft, "OnClick", EventArgs.Empty)
+        Assert.Equal(x, Main.CamContainer.Location.X)
+    End Sub
+
+    <Fact>
+    Public Sub D21_HoverShowsEachControlsTooltip()
+        For Each pair In {Tuple.Create(Of Control, String)(Main.HautBtn, "Tourelle Haut"), Tuple.Create(Of Control, String)(Main.Perf, "Fluidité"),
+                          Tuple.Create(Of Control, String)(Main.SlideRight, "Caméras suivantes"), Tuple.Create(Of Control, String)(Tile(1), "Cliquez pour vous connecter")}
+            Raise(pair.Item1, "OnMouseHover", EventArgs.Empty)
+            Assert.Equal(pair.Item2, Main.CommandeTip.GetToolTip(pair.Item1))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub D23_AfterASliderFocusGoesBackToTheSteering()
+        Raise(Main.DebitVideoTrackBar, "OnEnter", EventArgs.Empty)
+        Assert.True(Main.ReGetFocusTimer.Enabled)
+        Assert.True(PumpUntil(Function() Not Main.ReGetFocusTimer.Enabled, 2))
+    End Sub
+
+    <Theory>
+    <InlineData(32, "resolution=CIF&videomaxbitrate=32&fps=5&compression=80&priority=framerate")>
+    <InlineData(511, "resolution=CIF&videomaxbitrate=511&fps=5&compression=20&priority=framerate")>
+    <InlineData(512, "resolution=2CIF&videomaxbitrate=512&fps=12&compression=10&priority=quality")>
+    <InlineData(3071, "resolution=2CIF&videomaxbitrate=3071&fps=25&compression=0&priority=quality")>
+    <InlineData(4096, "resolution=4CIF&videomaxbitrate=4096&fps=25&compression=0&priority=quality")>
+    Public Sub SynthMediaURlFollowsTheBitrateBands(ByVal bitrate As Integer, ByVal settings As String)
+        Main.DebitVideoTrackBar.Value = bitrate
+        Assert.Equal("axrtsp://127.0.0.1:18086/axis-media/media.amp?videocodec=h264&" & settings & "&videokeyframeinterval=30", Main.SynthMediaURl(2))
+    End Sub
+
+    <Fact>
+    Public Sub QualityCalcTurnsBytesIntoBitsWithinItsBounds()
+        Assert.Equal(800, Call_("QualityCalc", 100))
+        Assert.Equal(3072, Call_("QualityCalc", 500))
+        Assert.Equal(32, Call_("QualityCalc", 3))
+    End Sub
+
+    <Fact>
+    Public Sub GetTrameAndGetCamIdBuildTheFrames()
+        Assert.Equal(New Byte() {1, 2, 2, &H4C, 4, 3}, Dalneza.EltavikPtzr.GetTrame("0102024C0403"))
+        Assert.Empty(Dalneza.EltavikPtzr.GetTrame(""))
+        Assert.Throws(Of FormatException)(Function() Dalneza.EltavikPtzr.GetTrame("01ZZ"))
+        Assert.Equal("FFFF", Dalneza.EltavikPtzr.GetCamId(1))
+        Assert.Equal("04", Dalneza.EltavikPtzr.GetCamId(4))
     End Sub
 
 End Class

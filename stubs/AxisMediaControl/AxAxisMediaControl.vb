@@ -98,8 +98,8 @@ Namespace AxAXISMEDIACONTROLLib
         End Sub
 
         Public Sub SaveCurrentImage(ByVal theFormat As Integer, ByVal theFile As String)
-            Using frame As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1))
-                frame.Save(theFile, Imaging.ImageFormat.Jpeg)
+            Using frame As New Bitmap(Math.Max(Width, 1), Math.Max(Height, 1)), file As IO.Stream = IO.File.Create(theFile)
+                frame.Save(file, Imaging.ImageFormat.Jpeg)
             End Using
         End Sub
 

@@ -71,7 +71,10 @@ Public Module StubServer
 
     Private Sub Log(ByVal port As Integer, ByVal text As String)
         SyncLock Outputs
-            File.AppendAllText(Path.Combine(Folder, "port-" & port & ".log"), Date.Now.ToString("HH:mm:ss.fff") & " " & text & vbLf)
+            Dim line As Byte() = Encoding.ASCII.GetBytes(Date.Now.ToString("HH:mm:ss.fff") & " " & text & vbLf)
+            Using log As New FileStream(Path.Combine(Folder, "port-" & port & ".log"), FileMode.Append, FileAccess.Write, FileShare.ReadWrite)
+                log.Write(line, 0, line.Length)
+            End Using
         End SyncLock
     End Sub
 
