@@ -27,16 +27,26 @@ Partial Public Class Form1
         Return cl.DownloadString("http://" & Endpoint(CamNr) & ":" & WebPort(CamNr) & "/axis-cgi/io/port.cgi?" & query)
     End Function
 
+    ''' <summary>
+    ''' Sets output n (1 or 2) active or inactive, and shows it on its relay button.
+    ''' </summary>
+    Private Sub SetPort(ByVal n As Integer, ByVal active As Boolean)
+        PortRequest("action=" & Uri.EscapeDataString(n & If(active, ":/", ":\")))
+        If n = 1 Then
+            PortOne = active
+            Relais1Btn.Image = If(active, My.Resources.r1_, My.Resources.r1)
+        Else
+            PortTwo = active
+            Relais2Btn.Image = If(active, My.Resources.r2_, My.Resources.r2)
+        End If
+    End Sub
+
     Public Sub OpenportOne()
-        PortRequest("action=" & Uri.EscapeDataString("1:/"))
-        PortOne = True
-        Relais1Btn.Image = My.Resources.r1_
+        SetPort(1, True)
     End Sub
 
     Public Sub CloseportOne()
-        PortRequest("action=" & Uri.EscapeDataString("1:\"))
-        PortOne = False
-        Relais1Btn.Image = My.Resources.r1
+        SetPort(1, False)
     End Sub
 
     ''' <summary>
@@ -47,15 +57,11 @@ Partial Public Class Form1
     End Sub
 
     Public Sub OpenportTwo()
-        PortRequest("action=" & Uri.EscapeDataString("2:/"))
-        PortTwo = True
-        Relais2Btn.Image = My.Resources.r2_
+        SetPort(2, True)
     End Sub
 
     Public Sub CloseportTwo()
-        PortRequest("action=" & Uri.EscapeDataString("2:\"))
-        PortTwo = False
-        Relais2Btn.Image = My.Resources.r2
+        SetPort(2, False)
     End Sub
 
     Public Sub CloseOpenportTwo()

@@ -4,7 +4,7 @@ Public Class findconf
     Private Sub Select_Another_Identifiant() Handles IdentifiantList.SelectedValueChanged
         Me.Hide()
         If Form1.AxisServ.Status = 263171 Or Form1.AxisServ.Status = 1027 Then
-            EltavikPtzr.CamStop(Form1.CamNr)
+            EltavikPtzr.CamStop(Form1.Vx(Form1.CamNr))
             EltavikPtzr.ChfOff()
             Form1.AxisServ.Stop()
             ' Record the stopped camera before CamNr is reset to 0, or the camera number would be
@@ -13,7 +13,7 @@ Public Class findconf
             Form1.CamNr = 0
         End If
         If Form1.AxisServPip.Status = 1027 Then
-            EltavikPtzr.CamStop(Form1.CamNrPiP)
+            EltavikPtzr.CamStop(Form1.Vx(Form1.CamNrPiP))
             EltavikPtzr.ChfOff()
             Form1.EventOnCamNr = Form1.CamNrPiP
             Form1.AxisServPip.Stop()
