@@ -116,6 +116,14 @@ Public Class CameraTests
     End Sub
 
     <Fact>
+    Public Sub D19_WithoutEclairageAutoConnectingSendsNoLight()
+        SetReg("EclairageAuto", "False")
+        ClickOn(Tile(1))
+        Threading.Thread.Sleep(300)
+        Assert.DoesNotContain("0102FFFF4E0403", ReceivedWithin(18082, {"", "", ""}))
+    End Sub
+
+    <Fact>
     Public Sub D11_AHeldButtonOrKeyRepeatsItsFrameUntilReleased()
         Main.CamNr = 1
         EltavikPtzrTo(1)

@@ -32,6 +32,26 @@ Public Class UpdaterTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("5.0.0.0", False)>
+    <InlineData(Nothing, False)>
+    <InlineData("9.0.0.0", True)>
+    Public Sub U1_QuitsByItselfWhenTheInstallerRunsAndNothingIsToDo(ByVal offered As String, ByVal stays As Boolean)
+        Dim installer As String = Path.Combine(StandInData(), "dalneza_inst_fr")
+        File.Copy("/bin/sleep", installer, True)
+        Using running As Process = Process.Start(installer, "30")
+            Try
+                Dim updater As Form1 = Started(offered)
+                Assert.Equal(stays, updater.Visible)
+                updater.Dispose()
+            Finally
+                running.Kill()
+                ' Application.Exit leaves a quit message for the next modal loop: one here takes it.
+                WithDialog(Sub() Call New Form().ShowDialog(), Sub(f) f.Close())
+            End Try
+        End Using
+    End Sub
+
     <Fact>
     Public Sub U2_InstallUnpacksBothZipsAndShowsTheNewVersion()
         Dim made As String = Path.Combine(StandInData(), "zips")
