@@ -291,10 +291,6 @@ Public Class CameraTests
         Assert.Contains("d16-recording.asf", listed)
     End Sub
 
-    Private Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(child) AllControls(child)))
-    End Function
-
     <Fact>
     Public Sub D17_SoundMuteVolumesAndPushToTalkUseTheSoundCamera()
         Main.SoundFromNr(1) = 2

@@ -63,6 +63,13 @@ Public Module Helpers
         target.GetType().GetMethod(onMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
 
+    ''' <summary>
+    ''' The control and every control inside it.
+    ''' </summary>
+    Public Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(child) AllControls(child)))
+    End Function
+
     Public Function Press(Optional ByVal button As MouseButtons = MouseButtons.Left) As MouseEventArgs
         Return New MouseEventArgs(button, 1, 5, 5, 0)
     End Function

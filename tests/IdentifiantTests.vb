@@ -167,18 +167,13 @@ Public Class IdentifiantTests
         File.WriteAllText(chosen, "[GENERAL]" & vbCrLf & "Nom=Imported" & vbCrLf)
         WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.DepuisUnFichierToolStripMenuItem1.PerformClick(),
                    Sub(f)
-                       Dim name = f.Controls.Find("fileNameComboBox", True)
-                       Dim combo As Control = f.Controls.OfType(Of Control).SelectMany(Function(c) All(c)).First(Function(c) TypeOf c Is ComboBox AndAlso c.Visible AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
+                       Dim combo As Control = AllControls(f).First(Function(c) TypeOf c Is ComboBox AndAlso c.Visible AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
                        combo.Text = chosen
-                       f.Controls.OfType(Of Control).SelectMany(Function(c) All(c)).OfType(Of Button)().First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Ouvrir")).PerformClick()
+                       AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Ouvrir")).PerformClick()
                    End Sub)
         Assert.Contains("Nom=Imported", File.ReadAllText(Path.Combine(Confs, "imported.in5")))
         Assert.Contains("imported", Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Cast(Of String)())
     End Sub
-
-    Private Function All(ByVal c As Control) As IEnumerable(Of Control)
-        Return {c}.Concat(c.Controls.OfType(Of Control).SelectMany(Function(child) All(child)))
-    End Function
 
     <Theory>
     <InlineData(DialogResult.Yes, False)>
