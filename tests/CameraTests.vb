@@ -14,8 +14,8 @@ Public Class CameraTests
         For Each port As Integer In {18081, 18082, 18084, 18085}
             Before(port) = Lines(port).Length
         Next
-        ' The camera dialogs find the file by the identifiant's name.
-        MakeIdentifiant("Alpha", "Alpha")
+        ' The camera dialogs find the loaded identifiant's file, whose name isn't its Nom.
+        MakeIdentifiant("Alpha_Hall", "Alpha Hall")
         StartDalneza()
         Main = Dalneza.My.MyProject.Forms.Form1
         Main.Login = "user"
@@ -102,8 +102,10 @@ Public Class CameraTests
 
     <Fact>
     Public Sub D9_ATileClickConnectsAndASecondClickDisconnects()
+        File.AppendAllText(Path.Combine(Confs, "Alpha_Hall.in5"), "[1]" & vbCrLf & "DebitUpload=100" & vbCrLf)
         ClickOn(Tile(1))
         Assert.Equal(1, Main.CamNr)
+        Assert.Equal(800, Main.DebitVideoTrackBar.Value)
         Assert.Equal(1027, Main.AxisServ.Status)
         Assert.StartsWith("axrtsp://127.0.0.1:18083/axis-media/media.amp?videocodec=h264&resolution=", Main.AxisServ.MediaURL)
         Assert.Contains("&videomaxbitrate=" & Main.DebitVideoTrackBar.Value & "&", Main.AxisServ.MediaURL)
@@ -207,18 +209,20 @@ Public Class CameraTests
         SetReg("SALogin", "sa")
         ClickOn(Tile(1), MouseButtons.Right)
         Dim newMac As String = Convert.ToBase64String(Enumerable.Repeat(CByte(7), 32).ToArray())
-        Dim shown As String = Nothing
+        Dim shown As String = Nothing, buttonsFit As Boolean
         WithDialog(Sub() Call_("ShowCamInfo"),
                    Sub(f)
                        Dim info = CType(f, Dalneza.ShowCamInfo)
                        shown = info.TypeCam.Text & "|" & info.PortCommandes.Text
                        info.Mod_Btn.PerformClick()
+                       buttonsFit = info.ClientRectangle.Contains(info.OkBtn.Bounds) AndAlso info.ClientRectangle.Contains(info.AnnulerBtn.Bounds)
                        info.MacChange.Text = newMac
                        info.OkBtn.PerformClick()
                    End Sub)
         Assert.Equal("Type: lansato|Port Commandes: 18082", shown)
+        Assert.True(buttonsFit)
         Assert.Equal(newMac, Main.MacAdress(1))
-        Assert.Equal(newMac, Main.ReadConf("1", "Mac", Path.Combine(Confs, "Alpha.in5")))
+        Assert.Equal(newMac, Main.ReadConf("1", "Mac", Path.Combine(Confs, "Alpha_Hall.in5")))
     End Sub
 
     <Fact>
@@ -228,7 +232,7 @@ Public Class CameraTests
         ClickOn(Main.Perf)
         Assert.Equal(3584, Main.DebitVideoTrackBar.Value)
         Assert.Equal("LOCAL HD", Main.QualInfo.Text)
-        Assert.Equal("3584", GetReg("Alpha1"))
+        Assert.Equal("3584", GetReg("Alpha_Hall1"))
         Assert.Equal(1, Main.AxisServ.Status)
         Assert.True(PumpUntil(Function() Main.AxisServ.Status = 1027, 2))
         ClickOn(Main.Qual)
@@ -246,7 +250,7 @@ Public Class CameraTests
         ClickOn(Tile(1))
         Raise(Main.Photo, "OnClick", EventArgs.Empty)
         Raise(Main.Photo, "OnClick", EventArgs.Empty)
-        Dim photos = Directory.GetFiles(Path.Combine(Application.StartupPath, "Photos"), "Alpha_" & Date.Now.ToString("yyyy_MM_dd") & "-*.jpg").Select(Function(p) Path.GetFileName(p)).ToList()
+        Dim photos = Directory.GetFiles(Path.Combine(Application.StartupPath, "Photos"), "Alpha_Hall_" & Date.Now.ToString("yyyy_MM_dd") & "-*.jpg").Select(Function(p) Path.GetFileName(p)).ToList()
         Try
             Assert.Contains(photos, Function(p) p.EndsWith("_1.jpg"))
             Assert.Contains(photos, Function(p) p.EndsWith("_2.jpg") OrElse p.EndsWith("_1.jpg") AndAlso photos.Count = 2)
@@ -257,11 +261,11 @@ Public Class CameraTests
 
     <Fact>
     Public Sub D15_RecordStartsABlinkingRecordingAndStopsIt()
-        Array.ForEach(Directory.GetFiles(Path.Combine(Application.StartupPath, "Enregistrements"), "Alpha_*.asf"), Sub(r) File.Delete(r))
+        Array.ForEach(Directory.GetFiles(Path.Combine(Application.StartupPath, "Enregistrements"), "Alpha_Hall_*.asf"), Sub(r) File.Delete(r))
         ClickOn(Tile(1))
         Raise(Main.RecVid, "OnClick", EventArgs.Empty)
         Assert.True(Main.RecBlink.Enabled)
-        Dim recordings = Directory.GetFiles(Path.Combine(Application.StartupPath, "Enregistrements"), "Alpha_" & Date.Now.ToString("yyyy_MM_dd") & "-*.asf")
+        Dim recordings = Directory.GetFiles(Path.Combine(Application.StartupPath, "Enregistrements"), "Alpha_Hall_" & Date.Now.ToString("yyyy_MM_dd") & "-*.asf")
         Try
             Assert.Single(recordings)
             Assert.True(PumpUntil(Function() Main.RecBlink.Interval = 1001, 2))

@@ -29,6 +29,13 @@ Public Module DalnezaHelpers
         If buttons.Count = 0 Then box.DialogResult = result Else buttons(0).PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' The text of a message box, which Mono's draws itself and keeps in a field of its own.
+    ''' </summary>
+    Public Function MessageText(ByVal box As Form) As String
+        Return box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)
+    End Function
+
     Public Sub SetReg(ByVal name As String, ByVal value As String)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RegKey, name, value)
     End Sub
@@ -58,9 +65,8 @@ Public Module DalnezaHelpers
     ''' Drops the forms without closing them, so that the next start is a new one.
     ''' </summary>
     Public Sub DropForms()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Hide()
-        Next
+        ' A popup hidden with its list refilled loads its identifiant again: that message is closed.
+        WithDialog(Sub() Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Hide()), Sub(box) box.Close())
         Dalneza.My.MyProject.Forms.Form1 = Nothing
         Dalneza.My.MyProject.Forms.findconf = Nothing
         Dalneza.My.MyProject.Forms.ConfDownaloader = Nothing

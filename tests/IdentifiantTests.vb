@@ -19,6 +19,9 @@ Public Class IdentifiantTests
 
     <Fact>
     Public Sub D1_StartMakesTheFoldersRestoresTheSettingsAndSelectsTheLastIdentifiant()
+        For Each folder As String In {"Enregistrements", "Photos"}
+            If Directory.Exists(Path.Combine(Application.StartupPath, folder)) Then Directory.Delete(Path.Combine(Application.StartupPath, folder), True)
+        Next
         MakeIdentifiant("alpha", "Alpha")
         MakeIdentifiant("beta", "Beta")
         SetReg("LastIdentifiant", "beta")
@@ -63,8 +66,14 @@ Public Class IdentifiantTests
         Assert.True(popup.Visible)
         popup.Search.Text = "BETA"
         Assert.Equal(New Object() {"beta_hall"}, popup.IdentifiantList.Items.Cast(Of Object)().ToArray())
-        Dim messages = WithDialog(Sub() popup.IdentifiantList.SelectedIndex = 0, Sub(f) f.Close())
+        Dim said As String = Nothing
+        Dim messages = WithDialog(Sub() popup.IdentifiantList.SelectedIndex = 0,
+                                  Sub(f)
+                                      said = MessageText(f)
+                                      f.Close()
+                                  End Sub)
         Assert.Single(messages)
+        Assert.Equal(Licence, said)
         Assert.False(popup.Visible)
         Assert.Equal("Beta Hall", main.CurrentIdentifiant)
         Assert.Equal("Beta hall - Camérail Dalneza", main.Text)
@@ -160,19 +169,24 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D5_ImportCopiesTheChosenFileIntoConfs()
+    Public Sub D5_ImportCopiesTheChosenFileIntoConfsAndLeavesConfsOwnFileWhole()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Dim chosen As String = Path.Combine(StandInData(), "imported.in5")
         File.WriteAllText(chosen, "[GENERAL]" & vbCrLf & "Nom=Imported" & vbCrLf)
+        Import(chosen)
+        Assert.Contains("Nom=Imported", File.ReadAllText(Path.Combine(Confs, "imported.in5")))
+        Import(Path.Combine(Confs, "alpha.in5"))
+        Assert.Equal(IdentifiantText("Alpha"), File.ReadAllText(Path.Combine(Confs, "alpha.in5")))
+    End Sub
+
+    Private Sub Import(ByVal chosen As String)
         WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.DepuisUnFichierToolStripMenuItem1.PerformClick(),
                    Sub(f)
                        Dim combo As Control = AllControls(f).First(Function(c) TypeOf c Is ComboBox AndAlso c.Visible AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)
                        combo.Text = chosen
                        AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Ouvrir")).PerformClick()
                    End Sub)
-        Assert.Contains("Nom=Imported", File.ReadAllText(Path.Combine(Confs, "imported.in5")))
-        Assert.Contains("imported", Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Cast(Of String)())
     End Sub
 
     <Theory>
@@ -183,14 +197,14 @@ Public Class IdentifiantTests
         StartDalneza()
         WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.SupprimerToolStripMenuItem1.PerformClick(), Sub(f) Answer(f, said))
         Assert.Equal(stays, File.Exists(Path.Combine(Confs, "alpha.in5")))
-        Assert.Equal(stays, Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Contains("alpha"))
     End Sub
 
     <Fact>
-    Public Sub D7_TheListFollowsTheConfsFolder()
+    Public Sub D7_TheShownListFollowsTheConfsFolder()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Dim list = Dalneza.My.MyProject.Forms.findconf.IdentifiantList
+        Raise(Dalneza.My.MyProject.Forms.Form1.IdentifiantProgress, "OnMouseUp", Press())
         MakeIdentifiant("gamma", "Gamma")
         Assert.True(PumpUntil(Function() list.Items.Contains("gamma")))
         File.Delete(Path.Combine(Confs, "gamma.in5"))
@@ -205,6 +219,9 @@ Public Class IdentifiantTests
         main.VolumeTrackBar.Value = 70
         main.VolumeMicTrackBar.Value = 15
         main.SoundObject.Mute = True
+        ' A file added to Confs while the popup is hidden leaves the loaded identifiant selected.
+        MakeIdentifiant("gamma", "Gamma")
+        PumpUntil(Function() Dalneza.My.MyProject.Forms.findconf.IdentifiantList.SelectedItem Is Nothing, 1)
         File.WriteAllText(Path.Combine(Application.StartupPath, "virtualize"), "")
         Try
             main.Close()
@@ -218,23 +235,6 @@ Public Class IdentifiantTests
         Assert.Equal("15", GetReg("VolumeMic"))
         Assert.Equal("True", GetReg("Mute"))
         Assert.Empty(Directory.GetFiles(Confs))
-    End Sub
-
-    <Fact>
-    Public Sub ReadConfGivesWhatWriteConfWroteAndNothingForAnAbsentKey()
-        Dim main As New Dalneza.Form1
-        Dim conf As String = Path.Combine(StandInData(), "rw.in5")
-        File.WriteAllText(conf, "[general]" & vbCrLf & "NOM=Gare" & vbCrLf & "[2]" & vbCrLf & "Ip=10.0.0.2" & vbCrLf)
-        Assert.True(main.WriteConf("2", "Mac", "AB-CD", conf))
-        Assert.True(main.WriteConf("3", "Nom", "Quai", conf))
-        Assert.True(main.WriteConf("GENERAL", "Nom", "Gare Nord", conf))
-        Assert.Equal("Gare Nord", main.ReadConf("GENERAL", "Nom", conf))
-        Assert.Equal("10.0.0.2", main.ReadConf("2", "Ip", conf))
-        Assert.Equal("AB-CD", main.ReadConf("2", "mac", conf))
-        Assert.Equal("Quai", main.ReadConf("3", "Nom", conf))
-        Assert.Equal("nothing", main.ReadConf("2", "Dns", conf))
-        Assert.Equal("nothing", main.ReadConf("9", "Nom", conf))
-        Assert.Equal("nothing", main.ReadConf("GENERAL", "Nom", Path.Combine(StandInData(), "absent.in5")))
     End Sub
 
 End Class

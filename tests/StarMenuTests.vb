@@ -23,9 +23,13 @@ Public Class StarMenuTests
         MakeIdentifiant("alpha", "Alpha")
         MakeIdentifiant("beta", "Beta")
         StartDalneza()
-        WithDialog(Sub() Dalneza.My.MyProject.Forms.findconf.IdentifiantList.SelectedItem = "beta", Sub(f) f.Close())
+        Dim list = Dalneza.My.MyProject.Forms.findconf.IdentifiantList
+        WithDialog(Sub() list.SelectedItem = "beta", Sub(f) f.Close())
         Main.CamNr = 2
-        Main.AutoconnectToolStripMenuItem.Checked = True
+        ' A file added to Confs while the popup is hidden leaves the loaded identifiant selected.
+        MakeIdentifiant("gamma", "Gamma")
+        PumpUntil(Function() list.SelectedItem Is Nothing, 1)
+        Main.AutoconnectToolStripMenuItem.PerformClick()
         Main.SauverLétatActuelToolStripMenuItem.PerformClick()
         Assert.Equal("True", GetReg("AutoConnectActif"))
         Assert.Equal("beta", GetReg("AutoConnectIdentifiant"))
@@ -35,6 +39,15 @@ Public Class StarMenuTests
         StartDalneza()
         Assert.True(Main.AutoconnectToolStripMenuItem.Checked)
         Assert.Equal("beta", Dalneza.My.MyProject.Forms.findconf.IdentifiantList.SelectedItem)
+    End Sub
+
+    <Fact>
+    Public Sub D18_D19_ThePanelsButtonsLieWithinTheWindow()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        For Each button As Control In {Main.MenuEtoile, Main.AutoBtn, Main.AmpouleBtn, Main.ParlerBtn, Main.Diag_btn}
+            Assert.True(Main.ClientRectangle.Contains(Main.RectangleToClient(button.RectangleToScreen(button.ClientRectangle))), button.Name)
+        Next
     End Sub
 
     <Fact>
@@ -69,6 +82,33 @@ Public Class StarMenuTests
         Assert.Equal("False", GetReg("SoundActivated"))
         Assert.True(Main.AfficherLaConfToolStripMenuItem.Available)
     End Sub
+
+    <Fact>
+    Public Sub D19_MiseAJourDalnezaStartsTheUpdaterBesideIt()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        Main.MiseÀJourToolStripMenuItem.PerformClick()
+        Dim updater As Process = Nothing
+        Assert.True(PumpUntil(Function()
+                                  updater = Process.GetProcesses().FirstOrDefault(Function(p) CommandLine(p).Contains("Lansato4Updater.exe"))
+                                  Return updater IsNot Nothing
+                              End Function))
+        Try
+            ' Started from a wrong path, it would end at once.
+            Threading.Thread.Sleep(3000)
+            Assert.False(updater.HasExited)
+        Finally
+            updater.Kill()
+        End Try
+    End Sub
+
+    Private Function CommandLine(ByVal p As Process) As String
+        Try
+            Return File.ReadAllText("/proc/" & p.Id & "/cmdline")
+        Catch ex As IOException
+            Return ""
+        End Try
+    End Function
 
     <Fact>
     Public Sub D19_DiagnosticPingsTheNetworkOfTheSetting()

@@ -59,22 +59,34 @@ Public Class UpdaterTests
         Directory.CreateDirectory(Path.Combine(made, "activex"))
         File.WriteAllText(Path.Combine(made, "update", "u2-update.txt"), "update")
         File.WriteAllText(Path.Combine(made, "activex", "u2-activex.txt"), "activex")
+        ' The update's Lansato 5.exe, of another version than the installed one.
+        Dim offered As Reflection.Emit.AssemblyBuilder = AppDomain.CurrentDomain.DefineDynamicAssembly(
+            New Reflection.AssemblyName("Lansato 5") With {.Version = New Version(9, 0, 0, 0)}, Reflection.Emit.AssemblyBuilderAccess.Save, Path.Combine(made, "update"))
+        offered.DefineVersionInfoResource()
+        offered.DefineDynamicModule("Lansato 5.exe", "Lansato 5.exe")
+        offered.Save("Lansato 5.exe")
         Dim fz As New ICSharpCode.SharpZipLib.Zip.FastZip
         fz.CreateZip(Path.Combine(Served, "update.zip"), Path.Combine(made, "update"), False, "")
         fz.CreateZip(Path.Combine(Served, "activex.zip"), Path.Combine(made, "activex"), False, "")
+        ' The installed one is set aside (this process has it loaded) and put back afterwards.
+        Dim installed As String = Path.Combine(Application.StartupPath, "Lansato 5.exe")
         Using updater As Form1 = Started("9.0.0.0")
+            File.Move(installed, installed & ".kept")
             Try
                 updater.install.PerformClick()
                 Assert.False(updater.Quit.Enabled)
                 Assert.True(PumpUntil(Function() updater.Status.Text = "Mise à jour terminée!"), updater.Status.Text)
                 Assert.Equal(100, updater.Progress.Value)
                 Assert.True(updater.Quit.Enabled)
+                Assert.Equal("9.0.0.0", updater.verinst.Text)
                 Assert.Equal("update", File.ReadAllText(Path.Combine(Application.StartupPath, "u2-update.txt")))
                 ' The system folder is the one of the kernel32 stand-in: bin/.
                 Assert.Equal("activex", File.ReadAllText(Path.Combine(Application.StartupPath, "u2-activex.txt")))
                 Assert.False(File.Exists(Path.Combine(Application.StartupPath, "update.zip")))
                 Assert.False(File.Exists(Path.Combine(Application.StartupPath, "activex.zip")))
             Finally
+                File.Delete(installed)
+                File.Move(installed & ".kept", installed)
                 File.Delete(Path.Combine(Application.StartupPath, "u2-update.txt"))
                 File.Delete(Path.Combine(Application.StartupPath, "u2-activex.txt"))
             End Try
@@ -83,7 +95,7 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub U2_InstallIsRefusedWhileDalnezaRuns()
-        ' A process named "Lansato 5", as Dalneza's is.
+        ' A process named "Lansato 5", as Windows names Dalneza's (Mono lists it as mono-sgen).
         Dim named As String = Path.Combine(StandInData(), "Lansato 5")
         File.Copy("/bin/sleep", named, True)
         Using running As Process = Process.Start(named, "30"), updater As Form1 = Started("9.0.0.0")

@@ -209,7 +209,7 @@ Partial Public Class Form1
                 Try
                     ' Any failure here falls back to 4096: a missing file, a missing DebitUpload,
                     ' or a value the track bar rejects.
-                    DebitVideoTrackBar.Value = QualityCalc(ReadConf(CamNr, "DebitUpload", Application.StartupPath & "\Confs\" & CurrentIdentifiant & ".in5"))
+                    DebitVideoTrackBar.Value = QualityCalc(ReadConf(CamNr, "DebitUpload", Application.StartupPath & "\Confs\" & findconf.IdentifiantList.SelectedItem & ".in5"))
                 Catch ex As Exception
                     DebitVideoTrackBar.Value = 4096
                 End Try

@@ -384,8 +384,8 @@ Partial Public Class Form1
     End Sub
 
     Public Sub FileSystem_Changed() Handles FileSystemWatch.Changed, FileSystemWatch.Created, FileSystemWatch.Deleted, FileSystemWatch.Renamed
-
-        findconf.PopulateIdentifiant()
+        ' Hidden, the popup's selection is the loaded identifiant; it lists Confs again as it shows.
+        If findconf.Visible Then findconf.PopulateIdentifiant()
     End Sub
 
 

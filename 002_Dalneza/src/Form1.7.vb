@@ -384,6 +384,10 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub Autoconnect_Click() Handles AutoconnectToolStripMenuItem.Click
+        AutoconnectToolStripMenuItem.Checked = StateInverter(AutoconnectToolStripMenuItem.Checked)
+    End Sub
+
     Private Sub Autoconnect_CheckedChanged() Handles AutoconnectToolStripMenuItem.CheckedChanged
         SaveReg("AutoConnectActif", AutoconnectToolStripMenuItem.Checked)
     End Sub
@@ -419,6 +423,11 @@ Partial Public Class Form1
         Shell("c:\program files\Internet Explorer\iexplore.exe http://www.support-vendor.example/support/assistance", AppWinStyle.NormalFocus)
     End Sub
 
+    Private Sub MiseAJour_Click() Handles MiseÀJourToolStripMenuItem.Click
+        ' The updater sits beside the program; it refuses to install while Dalneza runs.
+        Process.Start(IO.Path.Combine(Application.StartupPath, "Lansato4Updater.exe"))
+    End Sub
+
     Private Sub ViaUpnpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViaUpnpToolStripMenuItem.Click
         Upnp.ShowDialog()
     End Sub
@@ -442,22 +451,21 @@ Partial Public Class Form1
     Private Sub Update_Identifiant() Handles MettreÀJourToolStripMenuItem1.Click
         UpdateMode = True
         ConfDownaloader.ShowDialog()
-        findconf.PopulateIdentifiant()
     End Sub
 
     Private Sub Import_Identifiant() Handles DepuisUnFichierToolStripMenuItem1.Click
         Dim ofd As New OpenFileDialog
         ofd.Filter = "Identifiant (*.in5)|*.in5"
         If ofd.ShowDialog() = DialogResult.OK Then
-            IO.File.Copy(ofd.FileName, Application.StartupPath & "\Confs\" & IO.Path.GetFileName(ofd.FileName), True)
-            findconf.PopulateIdentifiant()
+            Dim target As String = IO.Path.Combine(Application.StartupPath, "Confs", IO.Path.GetFileName(ofd.FileName))
+            ' A file chosen in Confs is already there: copied onto itself, it would be emptied.
+            If IO.Path.GetFullPath(ofd.FileName) <> IO.Path.GetFullPath(target) Then IO.File.Copy(ofd.FileName, target, True)
         End If
     End Sub
 
     Private Sub Delete_Identifiant() Handles SupprimerToolStripMenuItem1.Click
         If MsgBox("Supprimer l'identifiant " & findconf.IdentifiantList.SelectedItem & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             IO.File.Delete(Application.StartupPath & "\Confs\" & findconf.IdentifiantList.SelectedItem & ".in5")
-            findconf.PopulateIdentifiant()
         End If
     End Sub
 

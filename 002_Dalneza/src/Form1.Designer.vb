@@ -362,7 +362,7 @@ Partial Class Form1
         '
         'AutoconnectToolStripMenuItem
         '
-        Me.AutoconnectToolStripMenuItem.CheckOnClick = True
+        Me.AutoconnectToolStripMenuItem.CheckOnClick = False
         Me.AutoconnectToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SauverLétatActuelToolStripMenuItem})
         Me.AutoconnectToolStripMenuItem.Name = "AutoconnectToolStripMenuItem"
         Me.AutoconnectToolStripMenuItem.Size = New System.Drawing.Size(201, 22)
@@ -1182,7 +1182,7 @@ Partial Class Form1
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(805, 457)
         Me.Controls.Add(Me.RatioLock_Btn)

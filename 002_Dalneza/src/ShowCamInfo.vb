@@ -26,11 +26,11 @@ Public Class ShowCamInfo
         MacChange.Show()
         OkBtn.Show()
         AnnulerBtn.Show()
-        MacChange.Text = Form1.ReadConf(Me.Nr.ToString(), "Mac", Application.StartupPath & "\Confs\" & Form1.CurrentIdentifiant & ".in5")
+        MacChange.Text = Form1.ReadConf(Me.Nr.ToString(), "Mac", Application.StartupPath & "\Confs\" & findconf.IdentifiantList.SelectedItem & ".in5")
     End Sub
 
     Private Sub OkBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkBtn.Click
-        Form1.WriteConf(Me.Nr.ToString(), "Mac", MacChange.Text, Application.StartupPath & "\Confs\" & Form1.CurrentIdentifiant & ".in5")
+        Form1.WriteConf(Me.Nr.ToString(), "Mac", MacChange.Text, Application.StartupPath & "\Confs\" & findconf.IdentifiantList.SelectedItem & ".in5")
         Form1.MacAdress(Nr) = MacChange.Text
         Me.Close()
     End Sub
