@@ -19,6 +19,7 @@ Public Class UpdaterTests
 
     <Theory>
     <InlineData("9.0.0.0", "Vous pouvez installer la mise à jour...")>
+    <InlineData("10.0.0.0", "Vous pouvez installer la mise à jour...")>
     <InlineData("5.0.0.0", "Dalneza est à jour!")>
     <InlineData("1.0.0.0", "Votre version est supérieure... Veinard!")>
     <InlineData(Nothing, "Problème critique / Pas d'internet...")>
@@ -90,6 +91,18 @@ Public Class UpdaterTests
                 File.Delete(Path.Combine(Application.StartupPath, "u2-update.txt"))
                 File.Delete(Path.Combine(Application.StartupPath, "u2-activex.txt"))
             End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub U2_AFailedDownloadInstallsNothingAndGivesTheButtonsBack()
+        File.Delete(Path.Combine(Served, "update.zip"))
+        Using updater As Form1 = Started("9.0.0.0")
+            updater.install.PerformClick()
+            Assert.True(PumpUntil(Function() updater.Quit.Enabled), updater.Status.Text)
+            Assert.True(updater.install.Enabled)
+            Assert.Equal("Problème critique / Pas d'internet...", updater.Status.Text)
+            Assert.Equal("5.0.0.0", updater.verinst.Text)
         End Using
     End Sub
 

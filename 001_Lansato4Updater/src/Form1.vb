@@ -30,12 +30,13 @@ Public Class Form1
 
         If verdispo.Text <> "" Then
 
-            If verdispo.Text > verinst.Text Then
+            ' Compared part by part as numbers, so 10.0.0.0 comes after 9.0.0.0.
+            If New Version(verdispo.Text) > New Version(verinst.Text) Then
                 Status.Text = "Vous pouvez installer la mise à jour..."
-            ElseIf verdispo.Text = verinst.Text Then
+            ElseIf New Version(verdispo.Text) = New Version(verinst.Text) Then
                 Status.Text = "Dalneza est à jour!"
                 If IsRunning("dalneza_inst_fr") Then Application.Exit()
-            ElseIf verdispo.Text < verinst.Text Then
+            ElseIf New Version(verdispo.Text) < New Version(verinst.Text) Then
                 Status.Text = "Votre version est supérieure... Veinard!"
             End If
 
@@ -82,6 +83,15 @@ Public Class Form1
     Private Sub ProgressFinished(ByVal sender As Object, _
                       ByVal e As System.ComponentModel.AsyncCompletedEventArgs) _
                       Handles DownloadClient.DownloadFileCompleted
+
+        ' A failed download installs nothing: it is said, and the buttons are given back.
+        If e.Error IsNot Nothing Then
+            Status.Text = "Problème critique / Pas d'internet..."
+            Quit.Enabled = True
+            install.Enabled = True
+            Etape = 1
+            Exit Sub
+        End If
 
         If Etape = 1 Then
             Me.Status.Text = "Téléchargement Lansato 5 terminé"
