@@ -146,6 +146,20 @@ Public Class CameraTests
         Assert.Contains("0102FFFF4A0403", Received(18082).Skip(held))
     End Sub
 
+    <Fact>
+    Public Sub D11_AMoveAgainstAServerOutOfReachEndsWithoutEndingTheProgram()
+        Main.CamNr = 1
+        ' A command port where nothing listens.
+        Dalneza.EltavikPtzr.SetServ("127.0.0.1", 18098)
+        Raise(Main.HautBtn, "OnMouseDown", Press())
+        Threading.Thread.Sleep(300)
+        Raise(Main.HautBtn, "OnMouseUp", Press())
+        Threading.Thread.Sleep(300)
+        EltavikPtzrTo(1)
+        ClickOn(Main.AutoBtn)
+        Assert.Equal({"0102FFFF4D0403"}, ReceivedWithin(18082, {""}))
+    End Sub
+
     Private Sub EltavikPtzrTo(ByVal a As Integer)
         Dalneza.EltavikPtzr.SetServ(Main.Endpoint(a), Main.SerialPort(a))
     End Sub
@@ -343,6 +357,23 @@ Public Class CameraTests
         Assert.Equal(x - 72, Main.CamContainer.Location.X)
         Raise(Main.SlideLeft, "OnClick", EventArgs.Empty)
         Assert.Equal(x, Main.CamContainer.Location.X)
+    End Sub
+
+    <Fact>
+    Public Sub D18_FlippedTheMainCameraIsStartedAndStoppedThroughItsOwnServer()
+        ClickOn(Tile(1))
+        ClickOn(Tile(2), MouseButtons.Right)
+        Call_("ShowInPiP")
+        ClickOn(Main.Flip_Btn)
+        Dim toMain As Integer = ReceivedWithin(18082, {"", "", "", ""}).Length
+        Dim toPip As Integer = ReceivedWithin(18085, {"", "", ""}).Length
+        ClickOn(Tile(1))
+        ClickOn(Tile(1))
+        ' Steering stays with the PiP camera.
+        ClickOn(Main.AutoBtn)
+        Assert.Equal({"0102F0010403", "0102F0430403", "0102F0430403", "0102F0FFFF0403", "0102FFFF410403", "0102FFFF430403", "0102FFFF4E0403"},
+                     ReceivedWithin(18082, New String(toMain + 6) {}).Skip(toMain).OrderBy(Function(f) f))
+        Assert.Equal({"0102024D0403"}, ReceivedWithin(18085, New String(toPip) {}).Skip(toPip))
     End Sub
 
     <Fact>

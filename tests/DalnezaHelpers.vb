@@ -65,8 +65,7 @@ Public Module DalnezaHelpers
     ''' Drops the forms without closing them, so that the next start is a new one.
     ''' </summary>
     Public Sub DropForms()
-        ' A popup hidden with its list refilled loads its identifiant again: that message is closed.
-        WithDialog(Sub() Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Hide()), Sub(box) box.Close())
+        Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Hide())
         Dalneza.My.MyProject.Forms.Form1 = Nothing
         Dalneza.My.MyProject.Forms.findconf = Nothing
         Dalneza.My.MyProject.Forms.ConfDownaloader = Nothing

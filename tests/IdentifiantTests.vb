@@ -78,13 +78,14 @@ Public Class IdentifiantTests
         Assert.Equal("Beta Hall", main.CurrentIdentifiant)
         Assert.Equal("Beta hall - Camérail Dalneza", main.Text)
         popup.Show()
-        ' Hidden with the list refilled, the popup selects its identifiant again, which loads it again.
-        Assert.Single(WithDialog(Sub() Raise(main, "OnActivated", EventArgs.Empty), Sub(f) f.Close()))
+        ' Hidden with the list refilled and nothing chosen, the popup selects its identifiant again
+        ' without loading it again.
+        Assert.Empty(WithDialog(Sub() Raise(main, "OnActivated", EventArgs.Empty), Sub(f) f.Close()))
         Assert.False(popup.Visible)
         Assert.Equal("beta_hall", popup.IdentifiantList.SelectedItem)
     End Sub
 
-    Private Function Download(ByVal login As String, ByVal pass As String, Optional ByVal replace As DialogResult = DialogResult.Yes) As String
+    Private Function Download(ByVal login As String, ByVal pass As String, Optional ByVal replace As DialogResult = DialogResult.Yes, Optional ByVal proxy As Net.IWebProxy = Nothing) As String
         Dim status As String = Nothing
         WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.DepuisInternetToolStripMenuItem1.PerformClick(),
                    Sub(f)
@@ -93,6 +94,7 @@ Public Class IdentifiantTests
                            Answer(f, If(f.Controls.OfType(Of Button)().Count() = 2, replace, DialogResult.OK))
                            Return
                        End If
+                       If proxy IsNot Nothing Then downloader.WebCL.Proxy = proxy
                        downloader.IdentifiantText.Text = login
                        downloader.PassText.Text = pass
                        downloader.OK_Button.PerformClick()
@@ -125,6 +127,16 @@ Public Class IdentifiantTests
         StartDalneza()
         Serve("gare", "s3cret", "Gare du Nord")
         Assert.Equal("Identifiant ou Mot de passe éronés", Download("gare", "wrong"))
+        Assert.Equal({Path.Combine(Confs, "alpha.in5")}, Directory.GetFiles(Confs))
+    End Sub
+
+    <Fact>
+    Public Sub D3_AConfServerOutOfReachIsSaidAndStoresNothing()
+        MakeIdentifiant("alpha", "Alpha")
+        StartDalneza()
+        Serve("gare", "s3cret", "Gare du Nord")
+        ' A proxy port where nothing listens.
+        Assert.Equal("Connectivité internet inexistante", Download("gare", "s3cret", proxy:=New Net.WebProxy("http://127.0.0.1:18098")))
         Assert.Equal({Path.Combine(Confs, "alpha.in5")}, Directory.GetFiles(Confs))
     End Sub
 

@@ -129,7 +129,7 @@ Public Class StarMenuTests
     End Sub
 
     <Fact>
-    Public Sub D19_UpnpMapsTheThreePortsOfTheLanServersAndFailsTheOthers()
+    Public Sub D19_UpnpMapsTheThreePortsOfTheLanServers()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Main.Lan(1) = True
@@ -149,7 +149,7 @@ Public Class StarMenuTests
                        f.Close()
                    End Sub)
         Assert.Equal({"Serveur 1-127.0.0.1", "18082", "18081", "18083", "---"}, listed)
-        Assert.Equal({"Serveur 1-127.0.0.1", "18081 -Succès", "18082 -Succès", "18083 -Succès", "---", "Serveur 2-", "0 -Echec", "0 -Echec", "0 -Echec", "---"}, applied.Take(10).ToArray())
+        Assert.Equal({"Serveur 1-127.0.0.1", "18081 -Succès", "18082 -Succès", "18083 -Succès", "---"}, applied)
         Assert.Equal({18081, 18082, 18083}, router.Select(Function(m) m.ExternalPort).ToArray())
         Assert.All(router, Sub(m) Assert.Equal("127.0.0.1", m.InternalClient))
     End Sub

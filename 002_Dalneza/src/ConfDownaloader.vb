@@ -22,9 +22,15 @@ Public Class ConfDownaloader
         Status.Text = Math.Round(e.ProgressPercentage) & " %"
     End Sub
 
-    Private Sub CL_Finish() Handles WebCL.DownloadFileCompleted
+    Private Sub CL_Finish(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles WebCL.DownloadFileCompleted
         fnametoload = Nothing
         OK_Button.Enabled = True
+        ' A download that failed stores nothing: the server gave no identifiant to judge.
+        If e.Error IsNot Nothing Then
+            Status.Text = "Connectivité internet inexistante"
+            System.IO.File.Delete(Application.StartupPath & "\Confs\NewConf.in5")
+            Exit Sub
+        End If
         Dim profilename As String = System.IO.Path.GetFileName(Form1.ReadConf("GENERAL", "Nom", Application.StartupPath & "\Confs\NewConf.in5").Replace(" ", "_"))
         If GetFileSize(Application.StartupPath & "\Confs\NewConf.in5") = 0 Then
             Status.Text = "Identifiant ou Mot de passe éronés"

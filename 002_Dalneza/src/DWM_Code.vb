@@ -73,7 +73,7 @@ Module DWM_Code
 #End Region
     End Structure
 
-    <DllImport("dwmapi.dll", PreserveSig:=False)> _
+    <DllImport("dwmapi.dll")> _
     Public Function DwmExtendFrameIntoClientArea(ByVal hWnd As System.IntPtr, _
      ByRef pMarInset As Margins) As Integer
     End Function

@@ -69,7 +69,7 @@ Public Class Diagnostic
         Catch ex As Exception
 
         End Try
-        If txtwifi = "Bornes Wifi EXT Visibles: " Then ListDiag.Items.Add(txtwifi) Else ListDiag.Items.Add(txtwifi & ".")
+        If txtwifi = "Bornes Wifi EXT Visibles: " Then ListDiag.Items.Add(txtwifi) Else ListDiag.Items.Add(txtwifi.Replace(": ,", ": ") & ".")
         DiagProgress.Value = 100
         Reload.Text = "Redémarrer"
         Reload.Enabled = True

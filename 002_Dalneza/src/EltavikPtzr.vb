@@ -129,49 +129,71 @@ Public Class EltavikPtzr
     ''' stops both.
     ''' </summary>
     Public Shared Sub UpCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        ' Camera 1 is addressed by the two bytes FF FF, so its frames are 7 bytes long. Cameras 2
-        ' to 4 use one id byte and get 6-byte frames. GetCamId follows the same rule.
-        Dim Trame As Byte() = GetTrame("0102FFFF470403")
-        ' The frame is sent once before the loop so that a quick tap still moves the camera, even
-        ' when UpHalt clears the flag before the loop first checks it.
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While UpRunning1
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            ' Camera 1 is addressed by the two bytes FF FF, so its frames are 7 bytes long. Cameras 2
+            ' to 4 use one id byte and get 6-byte frames. GetCamId follows the same rule.
+            Dim Trame As Byte() = GetTrame("0102FFFF470403")
+            ' The frame is sent once before the loop so that a quick tap still moves the camera, even
+            ' when UpHalt clears the flag before the loop first checks it.
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        ' Closing ends the TCP connection that was opened for this single move. Each new Start
-        ' opens a fresh one.
-        mySocket.Close()
+            While UpRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+            ' A server that can't be reached, or that drops the connection, ends this move's thread
+            ' and not the program.
+        Finally
+            ' Closing ends the TCP connection that was opened for this single move. Each new Start
+            ' opens a fresh one.
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010202470403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While UpRunning2
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010202470403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While UpRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010203470403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While UpRunning3
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010203470403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While UpRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010204470403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While UpRunning4
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010204470403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While UpRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -207,43 +229,63 @@ Public Class EltavikPtzr
     ''' The same holds for the Left (48) and Right (49) methods.
     ''' </summary>
     Public Shared Sub DownCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF4A0403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While DownRunning1
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF4A0403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While DownRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102024A0403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While DownRunning2
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102024A0403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While DownRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102034A0403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While DownRunning3
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102034A0403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While DownRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102044A0403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While DownRunning4
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102044A0403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While DownRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -271,43 +313,63 @@ Public Class EltavikPtzr
     End Sub
 
     Public Shared Sub LeftCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF480403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While LeftRunning1
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF480403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While LeftRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub LeftCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010202480403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While LeftRunning2
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010202480403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While LeftRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub LeftCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010203480403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While LeftRunning3
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010203480403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While LeftRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub LeftCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010204480403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While LeftRunning4
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010204480403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While LeftRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -335,43 +397,63 @@ Public Class EltavikPtzr
     End Sub
 
     Public Shared Sub RightCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF490403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While RightRunning1
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF490403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While RightRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub RightCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010202490403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While RightRunning2
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010202490403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While RightRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub RightCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010203490403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While RightRunning3
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010203490403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While RightRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub RightCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010204490403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        While RightRunning4
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010204490403")
             mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            While RightRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -407,49 +489,69 @@ Public Class EltavikPtzr
     ''' them.
     ''' </summary>
     Public Shared Sub UpRightCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        ' Trame now holds the UpCam frame, so only this vertical frame repeats in the loop. The
-        ' horizontal frame goes out once, at the start.
-        Trame = GetTrame("0102FFFF470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpRightRunning1
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            ' Trame now holds the UpCam frame, so only this vertical frame repeats in the loop. The
+            ' horizontal frame goes out once, at the start.
+            Trame = GetTrame("0102FFFF470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpRightRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpRightCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010202490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("010202470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpRightRunning2
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010202490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("010202470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpRightRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpRightCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010203490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("010203470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpRightRunning3
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010203490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("010203470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpRightRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpRightCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010204490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("010204470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpRightRunning4
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010204490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("010204470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpRightRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -480,48 +582,68 @@ Public Class EltavikPtzr
     ''' This does the same as UpRightCam1, but the repeated frame is the DownCam frame.
     ''' </summary>
     Public Shared Sub DownRightCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102FFFF4A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While DownRightRunning1
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102FFFF4A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While DownRightRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownRightCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010202490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102024A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While DownRightRunning2
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010202490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102024A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While DownRightRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownRightCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010203490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102034A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While DownRightRunning3
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010203490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102034A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While DownRightRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownRightCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010204490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102044A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010204490403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102044A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
 
-        Threading.Thread.Sleep(Latency)
-        While DownRightRunning4
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+            Threading.Thread.Sleep(Latency)
+            While DownRightRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -552,47 +674,67 @@ Public Class EltavikPtzr
     ''' This sends the LeftCam frame once, then repeats the UpCam frame.
     ''' </summary>
     Public Shared Sub UpLeftCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102FFFF470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpLeftRunning1
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102FFFF470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpLeftRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpLeftCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010202480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("010202470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpLeftRunning2
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010202480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("010202470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpLeftRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpLeftCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010203480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("010203470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpLeftRunning3
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010203480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("010203470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpLeftRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub UpLeftCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010204480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("010204470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While UpLeftRunning4
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010204480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("010204470403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While UpLeftRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -623,47 +765,67 @@ Public Class EltavikPtzr
     ''' This sends the LeftCam frame once, then repeats the DownCam frame.
     ''' </summary>
     Public Shared Sub DownLeftCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102FFFF4A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While DownLeftRunning1
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102FFFF4A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While DownLeftRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownLeftCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010202480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102024A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While DownLeftRunning2
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010202480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102024A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While DownLeftRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownLeftCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010203480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102034A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While DownLeftRunning3
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010203480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102034A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While DownLeftRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub DownLeftCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("010204480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Trame = GetTrame("0102044A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        Threading.Thread.Sleep(Latency)
-        While DownLeftRunning4
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("010204480403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Trame = GetTrame("0102044A0403") : mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+            Threading.Thread.Sleep(Latency)
+            While DownLeftRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -698,39 +860,59 @@ Public Class EltavikPtzr
     ''' reaches the loop check, the connection opens and closes without sending a frame.
     ''' </summary>
     Public Shared Sub ZoomPlusCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF4C0403")
-        While ZoomPlusRunning1
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF4C0403")
+            While ZoomPlusRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub ZoomPlusCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102024C0403")
-        While ZoomPlusRunning2
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102024C0403")
+            While ZoomPlusRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub ZoomPlusCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102034C0403")
-        While ZoomPlusRunning3
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102034C0403")
+            While ZoomPlusRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub ZoomPlusCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102044C0403")
-        While ZoomPlusRunning4
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102044C0403")
+            While ZoomPlusRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub ZoomMoinsStart(ByVal CamNr As Byte)
@@ -757,39 +939,59 @@ Public Class EltavikPtzr
     ''' This behaves like ZoomPlusCam1, with 4B in place of 4C, and has the same quick-release case.
     ''' </summary>
     Public Shared Sub ZoomMoinsCam1()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102FFFF4B0403")
-        While ZoomMoinsRunning1
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102FFFF4B0403")
+            While ZoomMoinsRunning1
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub ZoomMoinsCam2()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102024B0403")
-        While ZoomMoinsRunning2
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102024B0403")
+            While ZoomMoinsRunning2
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub ZoomMoinsCam3()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102034B0403")
-        While ZoomMoinsRunning3
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102034B0403")
+            While ZoomMoinsRunning3
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub ZoomMoinsCam4()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102044B0403")
-        While ZoomMoinsRunning4
-            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
-        End While
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102044B0403")
+            While ZoomMoinsRunning4
+                mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial) : Threading.Thread.Sleep(Latency)
+            End While
+        Catch ex As Exception
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
 #End Region
@@ -813,14 +1015,18 @@ Public Class EltavikPtzr
     End Sub
 
     ''' <summary>
-    ''' Unlike Light, this has no Try, so a failed Connect or Send goes back to the caller.
-    ''' RailLeft, RailRight, RailStop, ChfOn and ChfOff behave the same way.
+    ''' Unlike Light, this lets a failed Connect or Send go back to the caller, once the socket is
+    ''' closed. RailLeft, RailRight, RailStop, ChfOn and ChfOff behave the same way.
     ''' </summary>
     Public Shared Sub Auto(ByVal Nr As Integer)
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "4D0403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "4D0403")
+            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -828,24 +1034,36 @@ Public Class EltavikPtzr
     ''' frame.
     ''' </summary>
     Public Shared Sub RailLeft(ByVal Nr As Integer)
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "440403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "440403")
+            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub RailRight(ByVal Nr As Integer)
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "420403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "420403")
+            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub RailStop(ByVal Nr As Integer)
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "450403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102" + GetCamId(Nr) + "450403")
+            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -853,20 +1071,28 @@ Public Class EltavikPtzr
     ''' 01 02 F0 FF FF 04 03, which is 7 bytes.
     ''' </summary>
     Public Shared Sub ChfOn(ByVal Nr As Integer)
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102F0" + GetCamId(Nr) + "0403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102F0" + GetCamId(Nr) + "0403")
+            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     ''' <summary>
     ''' This frame carries no camera id, and CamStop and CamStopAll both end with this same frame.
     ''' </summary>
     Public Shared Sub ChfOff()
-        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp) : mySocket.Connect(IP, Port)
-        Dim Trame As Byte() = GetTrame("0102F0430403")
-        mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
-        mySocket.Close()
+        Dim mySocket As New System.Net.Sockets.Socket(Net.Sockets.AddressFamily.InterNetwork, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+        Try
+            mySocket.Connect(IP, Port)
+            Dim Trame As Byte() = GetTrame("0102F0430403")
+            mySocket.Send(Trame, 0, Trame.Length, Net.Sockets.SocketFlags.Partial)
+        Finally
+            mySocket.Close()
+        End Try
     End Sub
 
     Public Shared Sub CamStop(ByVal Nr As Integer)

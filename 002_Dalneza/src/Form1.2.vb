@@ -85,6 +85,9 @@ Partial Public Class Form1
         ' This only requests a stop. The wait below makes sure the worker has ended before it is
         ' restarted.
         BackCamChecker.CancelAsync()
+        For Each oldTile As Control In CamContainer.Controls.Cast(Of Control)().ToList()
+            oldTile.Dispose()
+        Next
         CamContainer.Controls.Clear()
 
 
@@ -147,15 +150,15 @@ Partial Public Class Form1
                 a += 1
             Loop
             ' Here a is one past the last camera: 2 means one camera, and 3 means two, giving
-            ' width 219 and a 36 px offset. With no camera a stays 1 and the width is 73.
+            ' width 146 and a 36 px offset. With no camera a stays 1 and the width is 0.
             If a = 2 Then
                 CamContainer.Width = 73
                 CamContainer.Location = New Point(73, 0)
             ElseIf a = 3 Then
-                CamContainer.Width = CInt(a * 73)
+                CamContainer.Width = CInt((a - 1) * 73)
                 CamContainer.Location = New Point(36, 0)
             Else
-                CamContainer.Width = CInt(a * 73)
+                CamContainer.Width = CInt((a - 1) * 73)
                 CamContainer.Location = New Point(0, 0)
             End If
 

@@ -24,19 +24,19 @@ Partial Public Class Form1
             Select Case Type.ToLower
                 Case "lansato"
                     g.DrawImage(My.Resources.LansatoGreen, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
                 Case "optima"
                     g.DrawImage(My.Resources.OptimaGreen, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
                 Case "visiona"
                     g.DrawImage(My.Resources.visionnagreen, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 18, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 18, 73, 15))
                 Case "view"
                     g.DrawImage(My.Resources.ViewGreen, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(39, 20, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(39, 20, 73, 15))
                 Case "adaptation"
                     g.DrawImage(My.Resources.AdaptationGreen, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
             End Select
             If lan Then
                 g.DrawImage(My.Resources.lan, 41, 0, 30, 29)
@@ -47,19 +47,19 @@ Partial Public Class Form1
             Select Case Type.ToLower
                 Case "lansato"
                     g.DrawImage(My.Resources.innovared, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
                 Case "optima"
                     g.DrawImage(My.Resources.OptimaRed, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
                 Case "visiona"
                     g.DrawImage(My.Resources.visionnared, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 18, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 18, 73, 15))
                 Case "view"
                     g.DrawImage(My.Resources.ViewRed, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(39, 20, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(39, 20, 73, 15))
                 Case "adaptation"
                     g.DrawImage(My.Resources.AdaptationRed, 0, 0, 73, 60)
-                    g.DrawString(Number, New Font("Courrier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
+                    g.DrawString(Number, New Font("Courier New", 8.75, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, New Rectangle(30, 22, 73, 15))
             End Select
         End If
         ' A connected camera gets the red cross drawn over its whole tile.
@@ -73,10 +73,10 @@ Partial Public Class Form1
         ' With x at 73 and width -73 the gradient is drawn mirrored left to right. It is only
         ' drawn when glass is in use (XP is False).
         If Not XP Then g.DrawImage(My.Resources.camdegradee, 73, 0, -73, 60)
-        g.DrawString(text.ToUpper, New Font("Courrier New", 6.75, FontStyle.Bold, GraphicsUnit.Point), maFont, New Rectangle(0, 50, 69, 10), New StringFormat(StringFormatFlags.DirectionRightToLeft))
+        g.DrawString(text.ToUpper, New Font("Courier New", 6.75, FontStyle.Bold, GraphicsUnit.Point), maFont, New Rectangle(0, 50, 69, 10), New StringFormat(StringFormatFlags.DirectionRightToLeft))
         ' When not XP, the label is drawn a second time in the same rectangle, which thickens the
         ' anti-aliased text.
-        If Not XP Then g.DrawString(text.ToUpper, New Font("Courrier New", 6.75, FontStyle.Bold, GraphicsUnit.Point), maFont, New Rectangle(0, 50, 69, 10), New StringFormat(StringFormatFlags.DirectionRightToLeft))
+        If Not XP Then g.DrawString(text.ToUpper, New Font("Courier New", 6.75, FontStyle.Bold, GraphicsUnit.Point), maFont, New Rectangle(0, 50, 69, 10), New StringFormat(StringFormatFlags.DirectionRightToLeft))
         g.Dispose()
         Return MyBitmap
     End Function

@@ -32,6 +32,8 @@ Partial Public Class Form1
             videopanelgrafx.DrawLine(Pens.White, (panelwidth - 2), 0, (panelwidth - 2), (panelheight))
             videopanelgrafx.DrawLine(Pens.White, 0, (panelheight - 1), (panelwidth), (panelheight - 1))
             videopanelgrafx.DrawLine(Pens.White, 0, (panelheight - 2), (panelwidth), (panelheight - 2))
+            videopanelgrafx.Dispose()
+            If VideoPanel.BackgroundImage IsNot Nothing Then VideoPanel.BackgroundImage.Dispose()
             VideoPanel.BackgroundImage = currentpanelimg
         Catch ex As Exception
         End Try

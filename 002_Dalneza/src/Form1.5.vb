@@ -167,7 +167,7 @@ Partial Public Class Form1
         Configure_Serv.Show()
         ' Login and password go in the URL user part, so the admin page opens already
         ' authenticated.
-        Configure_Serv.WebBr.Navigate("http://" & Login & ":" & Pass & "@" & Endpoint(ContextMenuCamNr) & ":" & WebPort(ContextMenuCamNr) & "/admin/users.shtml?id=73")
+        Configure_Serv.WebBr.Navigate("http://" & Uri.EscapeDataString(Login) & ":" & Uri.EscapeDataString(Pass) & "@" & Endpoint(ContextMenuCamNr) & ":" & WebPort(ContextMenuCamNr) & "/admin/users.shtml?id=73")
     End Sub
 
 
@@ -218,10 +218,9 @@ Partial Public Class Form1
 
             AxisServ.MediaURL = SynthMediaURl(CamNr)
 
-            If Flipped = True Then
-                EltavikPtzr.SetServ(Endpoint(CamNrPiP), SerialPort(CamNrPiP))
-            Else : EltavikPtzr.SetServ(Endpoint(CamNr), SerialPort(CamNr))
-            End If
+            ' The camera is started through its own server; steering goes back to the PiP camera
+            ' below when Flipped.
+            EltavikPtzr.SetServ(Endpoint(CamNr), SerialPort(CamNr))
 
             EltavikPtzr.CamStart(Vx(CamNr))
             EltavikPtzr.ChfOn(Vx(CamNr))
@@ -236,7 +235,7 @@ Partial Public Class Form1
                         Else : OpenportOne()
                         End If
                     Else
-                        EltavikPtzr.Light(Vx(SendPtzrToCam))
+                        EltavikPtzr.Light(Vx(CamNr))
                     End If
 
                 Catch ex As Exception
@@ -244,6 +243,7 @@ Partial Public Class Form1
                 End Try
 
             End If
+            If Flipped = True Then EltavikPtzr.SetServ(Endpoint(CamNrPiP), SerialPort(CamNrPiP)) 'remet le serv pip si inversion
 
             UpdateIndentifiantProgress(CurrentIdentifiant, False)
             AxisServ.Play()
@@ -260,10 +260,12 @@ Partial Public Class Form1
             Perf.Show()
             Qual.Show()
         Else
-            ' Disconnect branch: stops the camera before the video, and releases port one on
-            ' visiona.
+            ' Disconnect branch: stops the camera through its own server before the video, and
+            ' releases port one on visiona.
+            EltavikPtzr.SetServ(Endpoint(CamNr), SerialPort(CamNr))
             EltavikPtzr.CamStop(Vx(CamNr))
             EltavikPtzr.ChfOff()
+            If Flipped = True Then EltavikPtzr.SetServ(Endpoint(CamNrPiP), SerialPort(CamNrPiP)) 'remet le serv pip si inversion
             AxisServ.Stop()
 
             If Type(CamNr).ToLower = "visiona" Then

@@ -414,18 +414,19 @@ Partial Public Class Form1
         If PiPPercent = 100 Then
             graphic.DrawImage(My.Resources.pip, 98, 22, 9, 4)
         End If
+        Dim nameFont As New Drawing.Font("Courier New", 15, FontStyle.Bold, GraphicsUnit.Pixel)
         ' The pressed state moves the arrow and text down one pixel and greys the text.
         If mousedown = False Then
             graphic.DrawImage(My.Resources.identifiantfleche, 180, 10, 14, 8)
             Try
                 ' An empty name makes Substring throw; the catch then leaves the name undrawn.
-                graphic.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), New Drawing.Font("Courrier New", 15, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.Black, 5, 4)
+                graphic.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), nameFont, Brushes.Black, 5, 4)
             Catch
             End Try
         Else
             graphic.DrawImage(My.Resources.identifiantfleche, 180, 11, 14, 8)
             Try
-                graphic.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), New Drawing.Font("Courrier New", 15, FontStyle.Bold, GraphicsUnit.Pixel), Brushes.DimGray, 5, 5)
+                graphic.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), nameFont, Brushes.DimGray, 5, 5)
             Catch
             End Try
         End If
@@ -435,9 +436,10 @@ Partial Public Class Form1
             ' Fallback title when the name is empty or Nothing.
             Me.Text = "Camérail Dalneza"
         End Try
-        ' Only the Graphics is disposed. The bitmap stays alive as the control's background image.
+        ' The bitmap stays alive as the control's background image, in place of the previous one.
         graphic.Dispose()
-
+        nameFont.Dispose()
+        If IdentifiantProgress.BackgroundImage IsNot Nothing Then IdentifiantProgress.BackgroundImage.Dispose()
         IdentifiantProgress.BackgroundImage = indentifiantimage
     End Sub
 

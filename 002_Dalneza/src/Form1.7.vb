@@ -113,6 +113,7 @@ Partial Public Class Form1
 
             ' Waits at most 500 ms for the connect attempt; a refused one ends in time too, unconnected.
             CheckPort = result.AsyncWaitHandle.WaitOne(500, True) AndAlso socket.Connected
+            socket.Close()
 
         Catch ex As Exception
             Return False
@@ -129,8 +130,7 @@ Partial Public Class Form1
                 trd.Name = CStr(i)
                 trd.IsBackground = True
                 trd.Start()
-                ' The pause lets the new thread read trd.Name before the next iteration replaces
-                ' trd.
+                ' The probes start 20 ms apart.
                 Thread.Sleep(20)
             End If
             i += 1
@@ -139,8 +139,8 @@ Partial Public Class Form1
         Thread.Sleep(5000) ' wait for the threads 
     End Sub
     Private Sub Runthreadcc() ' run on thread
-        ' The camera number arrives through the shared trd field, set just before Start.
-        Dim camera As Integer = CInt(trd.Name)
+        ' The camera number arrives as the thread's own name, set just before Start.
+        Dim camera As Integer = CInt(Thread.CurrentThread.Name)
         Dim PreviousAddress As String = Endpoint(camera) ' store the old adress
         ' Tries the direct LAN address first, then the remote name on the web port. An empty
         ' Endpoint marks the camera as unreachable.
@@ -154,9 +154,12 @@ Partial Public Class Form1
             Endpoint(camera) = "" ' fail
             Lan(camera) = False
         End If
-        ' The handler reads EventOnCamNr to know which camera changed.
-        EventOnCamNr = camera
-        CamStatus.RaiseEvents()
+        ' The handler reads EventOnCamNr to know which camera changed, so the probes hand their
+        ' events on one at a time.
+        SyncLock CamStatus
+            EventOnCamNr = camera
+            CamStatus.RaiseEvents()
+        End SyncLock
     End Sub
 
     Public Sub CheckCamsAgain() Handles BackCamChecker.RunWorkerCompleted
@@ -197,11 +200,13 @@ Partial Public Class Form1
         ShouldClose = True
         BackCamChecker.CancelAsync() ' cancel async worker
         If AxisServ.Visible Then
+            EltavikPtzr.SetServ(Endpoint(CamNr), SerialPort(CamNr))
             EltavikPtzr.CamStop(Vx(CamNr))
             EltavikPtzr.ChfOff()
             AxisServ.Stop()
         End If
         If AxisServPip.Visible Then
+            EltavikPtzr.SetServ(Endpoint(CamNrPiP), SerialPort(CamNrPiP))
             EltavikPtzr.CamStop(Vx(CamNrPiP))
             EltavikPtzr.ChfOff()
             AxisServPip.Stop()

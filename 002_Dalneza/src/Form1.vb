@@ -137,8 +137,8 @@ Partial Public Class Form1
     'END REQ
 
     'GIVE FOCUS When LUM FOCUS ETC ARE PUSHED
-    Private Declare Function SetFocus Lib "user32" (ByVal hwnd As Long) As Long
-    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function SetFocus Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
+    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
     'GIVE FOCUS When LUM FOCUS ETC ARE PUSHED
 
     Public EventOnCamNr As Integer

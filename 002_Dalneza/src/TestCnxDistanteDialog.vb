@@ -18,7 +18,7 @@ Public Class TestCnxDistanteDialog
     End If
   End Sub
 
-    Private Sub LoadedResult() Handles WbBrowZ.Navigated
+    Private Sub LoadedResult() Handles WbBrowZ.DocumentCompleted
         ' The router setup button is shown only when the test page contains this text.
         If WbBrowZ.DocumentText.Contains("pas configuré") Then UpnpConfig.Visible = True
     End Sub

@@ -40,12 +40,14 @@ Public Class Upnp
     ResultList.Items.Clear()
     Dim u As Integer = 1
     While u <> Pb.Maximum
-      ResultList.Items.Add("Serveur " & u & "-" & EndPoint(u))
-      PAdd(EndPoint(u), CInt(WebPort(u)), "Dorvovia_Web_" & u.ToString)
-      PAdd(EndPoint(u), CInt(SerialPort(u)), "Dorvovia_Web_" & u.ToString)
-      PAdd(EndPoint(u), CInt(RtpPort(u)), "Dorvovia_Web_" & u.ToString)
+      If EndPoint(u) <> "" Then
+        ResultList.Items.Add("Serveur " & u & "-" & EndPoint(u))
+        PAdd(EndPoint(u), CInt(WebPort(u)), "Dorvovia_Web_" & u.ToString)
+        PAdd(EndPoint(u), CInt(SerialPort(u)), "Dorvovia_Serial_" & u.ToString)
+        PAdd(EndPoint(u), CInt(RtpPort(u)), "Dorvovia_Rtp_" & u.ToString)
 
-      ResultList.Items.Add("---")
+        ResultList.Items.Add("---")
+      End If
       Pb.Value = u
 
       u = u + 1

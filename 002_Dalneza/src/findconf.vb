@@ -1,9 +1,12 @@
 Public Class findconf
     Public LastIdentifiant As String
+    Private Restoring As Boolean
 
     Private Sub Select_Another_Identifiant() Handles IdentifiantList.SelectedValueChanged
+        If Restoring Then Exit Sub
         Me.Hide()
         If Form1.AxisServ.Status = 263171 Or Form1.AxisServ.Status = 1027 Then
+            EltavikPtzr.SetServ(Form1.Endpoint(Form1.CamNr), Form1.SerialPort(Form1.CamNr))
             EltavikPtzr.CamStop(Form1.Vx(Form1.CamNr))
             EltavikPtzr.ChfOff()
             Form1.AxisServ.Stop()
@@ -13,6 +16,7 @@ Public Class findconf
             Form1.CamNr = 0
         End If
         If Form1.AxisServPip.Status = 1027 Then
+            EltavikPtzr.SetServ(Form1.Endpoint(Form1.CamNrPiP), Form1.SerialPort(Form1.CamNrPiP))
             EltavikPtzr.CamStop(Form1.Vx(Form1.CamNrPiP))
             EltavikPtzr.ChfOff()
             Form1.EventOnCamNr = Form1.CamNrPiP
@@ -45,7 +49,7 @@ Public Class findconf
             ' Everything from the last dot is cut off for display, e.g. "hall.in5" shows as
             ' "hall".
             Dim o As Integer = a.LastIndexOf(".")
-            If a.Contains("in5") = True Then
+            If a.EndsWith(".in5") = True Then
                 ' The search match ignores case; an empty search lists every file.
                 If a.ToLower.Contains(Me.Search.Text.ToLower) _
                    Or Me.Search.Text = "" Then
@@ -64,9 +68,12 @@ Public Class findconf
             Me.Search.Select()
             PopulateIdentifiant()
         Else
-            ' On hide, restore the remembered item if the list lost its selection.
+            ' On hide, restore the remembered item if the list lost its selection, without loading
+            ' it again.
             If Me.IdentifiantList.SelectedItem = "" Then
+                Restoring = True
                 Me.IdentifiantList.SelectedItem = LastIdentifiant
+                Restoring = False
             End If
         End If
     End Sub
