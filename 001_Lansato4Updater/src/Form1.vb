@@ -31,12 +31,13 @@ Public Class Form1
         If verdispo.Text <> "" Then
 
             ' Compared part by part as numbers, so 10.0.0.0 comes after 9.0.0.0.
-            If New Version(verdispo.Text) > New Version(verinst.Text) Then
+            Dim dispo As New Version(verdispo.Text), inst As New Version(verinst.Text)
+            If dispo > inst Then
                 Status.Text = "Vous pouvez installer la mise à jour..."
-            ElseIf New Version(verdispo.Text) = New Version(verinst.Text) Then
+            ElseIf dispo = inst Then
                 Status.Text = "Dalneza est à jour!"
                 If IsRunning("dalneza_inst_fr") Then Application.Exit()
-            ElseIf New Version(verdispo.Text) < New Version(verinst.Text) Then
+            ElseIf dispo < inst Then
                 Status.Text = "Votre version est supérieure... Veinard!"
             End If
 
