@@ -13,7 +13,7 @@ Partial Public Class Form1
 
     Private Sub CamMu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) 'camera cliquer
         sender.enabled = True
-        sender.backgroundimage = cammdmu
+        sender.backgroundimage = PressedTileImage
 
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -101,7 +101,7 @@ Partial Public Class Form1
     Private Sub CamMd(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         sender.enabled = True
         ' A single shared field, so only one pressed thumbnail can be restored at a time.
-        cammdmu = sender.backgroundimage
+        PressedTileImage = sender.backgroundimage
         Dim mybmp As New Bitmap(73, 60)
         Dim graph As Graphics = Graphics.FromImage(mybmp)
         graph.CompositingQuality = CompositingQuality.HighQuality
@@ -120,7 +120,7 @@ Partial Public Class Form1
     Private Sub ShowInPiP()
         CamNrPiP = ContextMenuCamNr
         PiPPercent = 10
-        UpdateIndentifiantProgress(CurrentIdentifiant, False)
+        UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
         AxisServPip.MediaUsername = Login
         AxisServPip.MediaPassword = Pass
@@ -198,7 +198,7 @@ Partial Public Class Form1
         If AxisServ.Status = 1 Then
             AutoConnectDone = True
             Percent = 10
-            UpdateIndentifiantProgress(CurrentIdentifiant, False)
+            UpdateIdentifiantProgress(CurrentIdentifiant, False)
 
             ' The registry key is identifier plus camera number. "xyxyxyxy" marks a missing value,
             ' so a stored bitrate wins over the configuration file.
@@ -245,7 +245,7 @@ Partial Public Class Form1
             End If
             If Flipped = True Then EltavikPtzr.SetServ(Endpoint(CamNrPiP), SerialPort(CamNrPiP)) 'remet le serv pip si inversion
 
-            UpdateIndentifiantProgress(CurrentIdentifiant, False)
+            UpdateIdentifiantProgress(CurrentIdentifiant, False)
             AxisServ.Play()
 
             CanSound = True

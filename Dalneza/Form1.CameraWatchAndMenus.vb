@@ -104,12 +104,12 @@ Partial Public Class Form1
         ParlerBtn.Image = My.Resources.parler
     End Sub
 
-    Public Function CheckPort(ByVal Addr As String, ByVal Portt As Integer) As Boolean
+    Public Function CheckPort(ByVal Addr As String, ByVal Port As Integer) As Boolean
         Try
             Dim socket As New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork, _
                                                                         System.Net.Sockets.SocketType.Stream, _
                                                                         System.Net.Sockets.ProtocolType.Tcp)
-            Dim result As IAsyncResult = socket.BeginConnect(Addr, Portt, Nothing, Nothing)
+            Dim result As IAsyncResult = socket.BeginConnect(Addr, Port, Nothing, Nothing)
 
             ' Waits at most 500 ms for the connect attempt; a refused one ends in time too, unconnected.
             CheckPort = result.AsyncWaitHandle.WaitOne(500, True) AndAlso socket.Connected
@@ -126,7 +126,7 @@ Partial Public Class Form1
         Do While Ip(i) <> "" ' for each configured cam
             ' The main and PiP cameras are in use and are not probed.
             If CamNr <> i And CamNrPiP <> i Then ' if it is the current cam , dont check it 
-                trd = New System.Threading.Thread(AddressOf Runthreadcc)
+                trd = New System.Threading.Thread(AddressOf CheckCam)
                 trd.Name = CStr(i)
                 trd.IsBackground = True
                 trd.Start()
@@ -138,7 +138,7 @@ Partial Public Class Form1
         ' Gives the probe threads time to finish, since they are never joined.
         Thread.Sleep(5000) ' wait for the threads 
     End Sub
-    Private Sub Runthreadcc() ' run on thread
+    Private Sub CheckCam() ' run on thread
         ' The camera number arrives as the thread's own name, set just before Start.
         Dim camera As Integer = CInt(Thread.CurrentThread.Name)
         Dim PreviousAddress As String = Endpoint(camera) ' store the old adress
@@ -445,7 +445,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Download_Another_Identifiant() Handles DepuisInternetToolStripMenuItem1.Click
         UpdateMode = False
-        ConfDownaloader.ShowDialog()
+        ConfDownloader.ShowDialog()
         findconf.PopulateIdentifiant()
         ' Setting SelectedIndex on an empty list would throw.
         If findconf.IdentifiantList.Items.Count > 0 Then
@@ -455,7 +455,7 @@ Partial Public Class Form1
 
     Private Sub Update_Identifiant() Handles MettreÀJourToolStripMenuItem1.Click
         UpdateMode = True
-        ConfDownaloader.ShowDialog()
+        ConfDownloader.ShowDialog()
     End Sub
 
     Private Sub Import_Identifiant() Handles DepuisUnFichierToolStripMenuItem1.Click

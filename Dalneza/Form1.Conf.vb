@@ -16,7 +16,7 @@ Partial Public Class Form1
 
 #End Region
 
-    Public Sub mybasegotfocus() Handles Me.Activated
+    Public Sub Form1_Activated() Handles Me.Activated
         findconf.Hide()
     End Sub
 

@@ -107,16 +107,16 @@ Partial Public Class Form1
         Select Case e.theNewStatus
             Case 19, 1025 'Streamstopped,activexstopped
                 Percent = 20
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
             Case 65555 ': Streamresumed = 65555
                 Percent = 33
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
             Case 66579 ': calculateingcontentdone = 66579
                 Percent = 66
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
             Case 263187, 1043 ': Readyforstreaming
                 Percent = 90
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
             Case 263171, 1027  'Streamplaying
                 AxisContainer.Visible = True
                 AxisServ.Visible = True
@@ -132,7 +132,7 @@ Partial Public Class Form1
                 CamStatus.RaiseEvents()
 
                 Percent = 100
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
                 GetportOne()
                 Alternativesound()
             Case 1
@@ -151,31 +151,31 @@ Partial Public Class Form1
                 Photo.Enabled = False
                 CamStatus.RaiseEvents()
                 Percent = 0
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
         End Select
     End Sub
     Public Sub AxisServPipStatus(ByVal sender As Object, ByVal e As AxAXISMEDIACONTROLLib._IAxisMediaControlEvents_OnStatusChangeEvent) Handles AxisServPip.OnStatusChange
         Select Case e.theNewStatus
             Case 19, 1025 'Streamstopped,activexstopped
                 PiPPercent = 66
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
             Case 1043 ': Readyforstreaming
                 PiPPercent = 90
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
             Case 1027  'Streamplaying
                 Flip_Btn.Visible = AxisServ.Visible
                 AxisServPip.Visible = True
                 AxisServPipContainer.Visible = True
                 CamStatus.RaiseEvents()
                 PiPPercent = 100
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
             Case 1
                 Flip_Btn.Visible = False
                 AxisServPip.Visible = False
                 AxisServPipContainer.Visible = False
                 CamStatus.RaiseEvents()
                 PiPPercent = 0
-                UpdateIndentifiantProgress(CurrentIdentifiant, False)
+                UpdateIdentifiantProgress(CurrentIdentifiant, False)
         End Select
     End Sub
     Public Sub Alternativesound()
@@ -253,7 +253,7 @@ Partial Public Class Form1
         Else
             ' With no profiles, the downloader dialog opens, and the first profile is selected
             ' only if one appeared.
-            ConfDownaloader.ShowDialog()
+            ConfDownloader.ShowDialog()
             If findconf.IdentifiantList.Items.Count > 0 Then findconf.IdentifiantList.SelectedIndex = 0
         End If
     End Sub

@@ -106,10 +106,10 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Builds the RTSP URL for camera numba from the bandwidth slider. Low bands favour frame rate
+    ''' Builds the RTSP URL for camera nr from the bandwidth slider. Low bands favour frame rate
     ''' at CIF; from 512 up the stream favours quality.
     ''' </summary>
-    Public Function SynthMediaURl(ByVal numba As Integer) As String
+    Public Function SynthMediaURl(ByVal nr As Integer) As String
         Dim frameratevar As String = ""
         Dim framenumber As Integer
         Dim compressionvar As Integer
@@ -160,7 +160,7 @@ Partial Public Class Form1
         ' Example: slider at 700 gives resolution=2CIF, videomaxbitrate=700, fps=12,
         ' compression=10, priority=quality. A value outside 0 to 4096 matches no band and leaves
         ' resolution and priority empty with fps and compression at 0.
-        Dim mediaurl As String = "axrtsp://" & Endpoint(numba) & ":" & RtpPort(numba) & "/axis-media/media.amp?videocodec=h264&resolution=" & frameratevar _
+        Dim mediaurl As String = "axrtsp://" & Endpoint(nr) & ":" & RtpPort(nr) & "/axis-media/media.amp?videocodec=h264&resolution=" & frameratevar _
         & "&videomaxbitrate=" & DebitVideoTrackBar.Value * 1 _
         & "&fps=" & framenumber _
         & "&compression=" & compressionvar _
@@ -275,7 +275,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub SlideLefttBtn_Hover() Handles SlideLeft.MouseHover
+    Private Sub SlideLeftBtn_Hover() Handles SlideLeft.MouseHover
         CommandeTip.SetToolTip(SlideLeft, "Caméras précédentes")
     End Sub
 
@@ -300,7 +300,7 @@ Partial Public Class Form1
     Private Sub Qual_Hover() Handles Qual.MouseHover
         CommandeTip.SetToolTip(Qual, "Qualité")
     End Sub
-    Private Sub Ferf_Hover() Handles Perf.MouseHover
+    Private Sub Perf_Hover() Handles Perf.MouseHover
         CommandeTip.SetToolTip(Perf, "Fluidité")
     End Sub
 
@@ -393,16 +393,16 @@ Partial Public Class Form1
     ''' Redraws the identifier selector: a 202×28 background, a green bar of Percent * 202 / 100
     ''' pixels (50 % gives 101) and a 7-pixel PiP bar along the bottom.
     ''' </summary>
-    Public Sub UpdateIndentifiantProgress(ByVal [texti] As String, ByVal mousedown As Boolean)
+    Public Sub UpdateIdentifiantProgress(ByVal identifiant As String, ByVal mousedown As Boolean)
         Try
             ' Names longer than 20 characters are cut. The Try absorbs a Nothing text.
-            If texti.Length > 20 Then
-                texti = texti.Substring(0, 20)
+            If identifiant.Length > 20 Then
+                identifiant = identifiant.Substring(0, 20)
             End If
         Catch
         End Try
-        Dim indentifiantimage As New Bitmap(202, 28)
-        Dim graphic As Graphics = Graphics.FromImage(indentifiantimage)
+        Dim identifiantimage As New Bitmap(202, 28)
+        Dim graphic As Graphics = Graphics.FromImage(identifiantimage)
         graphic.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
         graphic.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         graphic.DrawImage(My.Resources.fondidentifiant, 0, 0, 202, 28)
@@ -420,18 +420,18 @@ Partial Public Class Form1
             graphic.DrawImage(My.Resources.identifiantfleche, 180, 10, 14, 8)
             Try
                 ' An empty name makes Substring throw; the catch then leaves the name undrawn.
-                graphic.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), nameFont, Brushes.Black, 5, 4)
+                graphic.DrawString(identifiant.ToUpper.Substring(0, 1) + identifiant.ToLower.Substring(1), nameFont, Brushes.Black, 5, 4)
             Catch
             End Try
         Else
             graphic.DrawImage(My.Resources.identifiantfleche, 180, 11, 14, 8)
             Try
-                graphic.DrawString(texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1), nameFont, Brushes.DimGray, 5, 5)
+                graphic.DrawString(identifiant.ToUpper.Substring(0, 1) + identifiant.ToLower.Substring(1), nameFont, Brushes.DimGray, 5, 5)
             Catch
             End Try
         End If
         Try
-            Me.Text = texti.ToUpper.Substring(0, 1) + texti.ToLower.Substring(1) & " - Camérail Dalneza"
+            Me.Text = identifiant.ToUpper.Substring(0, 1) + identifiant.ToLower.Substring(1) & " - Camérail Dalneza"
         Catch
             ' Fallback title when the name is empty or Nothing.
             Me.Text = "Camérail Dalneza"
@@ -440,15 +440,15 @@ Partial Public Class Form1
         graphic.Dispose()
         nameFont.Dispose()
         If IdentifiantProgress.BackgroundImage IsNot Nothing Then IdentifiantProgress.BackgroundImage.Dispose()
-        IdentifiantProgress.BackgroundImage = indentifiantimage
+        IdentifiantProgress.BackgroundImage = identifiantimage
     End Sub
 
     Private Sub IdentifiantProgress_MouseDown() Handles IdentifiantProgress.MouseDown
-        UpdateIndentifiantProgress(CurrentIdentifiant, True)
+        UpdateIdentifiantProgress(CurrentIdentifiant, True)
     End Sub
 
     Private Sub IdentifiantProgress_Mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles IdentifiantProgress.MouseUp
-        UpdateIndentifiantProgress(CurrentIdentifiant, False)
+        UpdateIdentifiantProgress(CurrentIdentifiant, False)
         ' The popup position is built from the form, panel and control locations, so it follows
         ' the selector wherever the window is.
         findconf.Location = New Point(8 + Me.Location.X + Controleur.Location.X + Me.IdentifiantProgress.Location.X, 30 + Me.Location.Y + Controleur.Location.Y + Me.IdentifiantProgress.Location.Y)

@@ -97,7 +97,7 @@ Partial Public Class Form1
     ' This timer rechecks if the window zoom/focus/steering controls of the three pbx "Zone Template" is enabled
     Public CanSound As Boolean = True
     Public WithEvents Focustimer As New System.Windows.Forms.Timer
-    Public cammdmu As Bitmap
+    Public PressedTileImage As Bitmap
     ' When a cam window have focus, it can store its number here to assign right command to right button
     Public ContextMenuCamNr As Integer
     Public Flipped As Boolean = False

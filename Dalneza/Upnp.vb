@@ -36,7 +36,7 @@ Public Class Upnp
     Close()
   End Sub
 
-  Private Sub Button1_Click() Handles Appliquer_Btn.Click
+  Private Sub Appliquer_Btn_Click() Handles Appliquer_Btn.Click
     ResultList.Items.Clear()
     Dim u As Integer = 1
     While u <> Pb.Maximum

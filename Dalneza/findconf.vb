@@ -26,7 +26,7 @@ Public Class findconf
         End If
         ' List items carry no extension, so ".in5" is added back to build the file path.
         Form1.CurrentIdentifiant = Form1.ReadConf("GENERAL", "Nom", Application.StartupPath & "\Confs\" & Me.IdentifiantList.SelectedItem.ToString & ".in5")
-        Form1.UpdateIndentifiantProgress(Form1.CurrentIdentifiant, False)
+        Form1.UpdateIdentifiantProgress(Form1.CurrentIdentifiant, False)
         Form1.LoadConf(Me.IdentifiantList.SelectedItem.ToString)
 
     End Sub
@@ -60,7 +60,7 @@ Public Class findconf
             i = i + 1
         Next
     End Sub
-    Public Sub closedbutnochange() Handles Me.VisibleChanged '//Esci senza modificare
+    Public Sub findconf_VisibleChanged() Handles Me.VisibleChanged
         If Me.Visible Then
             ' Remember the selection before repopulating clears the list.
             LastIdentifiant = CStr(Me.IdentifiantList.SelectedItem)

@@ -68,7 +68,7 @@ Public Module DalnezaHelpers
         Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Hide())
         Dalneza.My.MyProject.Forms.Form1 = Nothing
         Dalneza.My.MyProject.Forms.findconf = Nothing
-        Dalneza.My.MyProject.Forms.ConfDownaloader = Nothing
+        Dalneza.My.MyProject.Forms.ConfDownloader = Nothing
     End Sub
 
 End Module

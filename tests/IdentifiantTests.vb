@@ -50,7 +50,7 @@ Public Class IdentifiantTests
                          opened = f
                          f.Close()
                      End Sub)
-        Assert.IsType(Of Dalneza.ConfDownaloader)(opened)
+        Assert.IsType(Of Dalneza.ConfDownloader)(opened)
         Assert.Equal(0, Dalneza.My.MyProject.Forms.findconf.IdentifiantList.Items.Count)
     End Sub
 
@@ -89,7 +89,7 @@ Public Class IdentifiantTests
         Dim status As String = Nothing
         WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.DepuisInternetToolStripMenuItem1.PerformClick(),
                    Sub(f)
-                       Dim downloader = TryCast(f, Dalneza.ConfDownaloader)
+                       Dim downloader = TryCast(f, Dalneza.ConfDownloader)
                        If downloader Is Nothing Then
                            Answer(f, If(f.Controls.OfType(Of Button)().Count() = 2, replace, DialogResult.OK))
                            Return
@@ -153,7 +153,7 @@ Public Class IdentifiantTests
 
     <Fact>
     Public Sub D3_HidePasswordTogglesTheMask()
-        Dim downloader As New Dalneza.ConfDownaloader
+        Dim downloader As New Dalneza.ConfDownloader
         downloader.CheckBox1.Checked = True
         Assert.Equal("*"c, downloader.PassText.PasswordChar)
         downloader.CheckBox1.Checked = False
@@ -171,7 +171,7 @@ Public Class IdentifiantTests
         Dim status As String = Nothing
         WithDialog(Sub() main.MettreÀJourToolStripMenuItem1.PerformClick(),
                    Sub(f)
-                       Dim downloader = CType(f, Dalneza.ConfDownaloader)
+                       Dim downloader = CType(f, Dalneza.ConfDownloader)
                        PumpUntil(Function() downloader.OK_Button.Enabled)
                        status = downloader.Status.Text
                        f.Close()

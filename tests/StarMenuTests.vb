@@ -119,7 +119,7 @@ Public Class StarMenuTests
         WithDialog(Sub() Raise(Main.Diag_btn, "OnMouseUp", Press()),
                    Sub(f)
                        Dim diag = CType(f, Dalneza.Diagnostic)
-                       PumpUntil(Function() diag.Reload.Enabled, 60)
+                       PumpUntil(Function() diag.DiagProgress.Value = 100, 60)
                        lines = diag.ListDiag.Items.Cast(Of String)().ToArray()
                        f.Close()
                    End Sub)

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports System.Net
 
-Public Class ConfDownaloader
+Public Class ConfDownloader
     Public WithEvents WebCL As New System.Net.WebClient
     Public fnametoload As String
     Private Sub OK_Button_Click() Handles OK_Button.Click
@@ -17,8 +17,8 @@ Public Class ConfDownaloader
     End Sub
 
 
-    Private Sub CL_PRog(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles WebCL.DownloadProgressChanged
-        ProgressBaW.Value() = e.ProgressPercentage
+    Private Sub CL_Progress(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles WebCL.DownloadProgressChanged
+        DownloadProgress.Value() = e.ProgressPercentage
         Status.Text = Math.Round(e.ProgressPercentage) & " %"
     End Sub
 
@@ -77,9 +77,9 @@ Public Class ConfDownaloader
         End If
     End Sub
 
-    Private Sub ConfDownaloader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ConfDownloader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Status.Text = "Prêt..."
-        ProgressBaW.Value = 0
+        DownloadProgress.Value = 0
         CheckBox1.Checked = True
         If Form1.UpdateMode = True Then
             CheckBox1.Visible = False

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ConfDownaloader
+Partial Class ConfDownloader
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -28,7 +28,7 @@ Partial Class ConfDownaloader
         Me.PassText = New System.Windows.Forms.TextBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
         Me.OK_Button = New System.Windows.Forms.Button()
-        Me.ProgressBaW = New System.Windows.Forms.ProgressBar()
+        Me.DownloadProgress = New System.Windows.Forms.ProgressBar()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.Status = New System.Windows.Forms.ToolStripStatusLabel()
         Me.Button1 = New System.Windows.Forms.Button()
@@ -88,12 +88,12 @@ Partial Class ConfDownaloader
         Me.OK_Button.TabIndex = 3
         Me.OK_Button.Text = "Go!"
         '
-        'ProgressBaW
+        'DownloadProgress
         '
-        Me.ProgressBaW.Location = New System.Drawing.Point(10, 81)
-        Me.ProgressBaW.Name = "ProgressBaW"
-        Me.ProgressBaW.Size = New System.Drawing.Size(130, 23)
-        Me.ProgressBaW.TabIndex = 4
+        Me.DownloadProgress.Location = New System.Drawing.Point(10, 81)
+        Me.DownloadProgress.Name = "DownloadProgress"
+        Me.DownloadProgress.Size = New System.Drawing.Size(130, 23)
+        Me.DownloadProgress.TabIndex = 4
         '
         'StatusStrip1
         '
@@ -119,14 +119,14 @@ Partial Class ConfDownaloader
         Me.Button1.TabIndex = 3
         Me.Button1.Text = "Quitter"
         '
-        'ConfDownaloader
+        'ConfDownloader
         '
         Me.AcceptButton = Me.OK_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(272, 134)
         Me.Controls.Add(Me.StatusStrip1)
-        Me.Controls.Add(Me.ProgressBaW)
+        Me.Controls.Add(Me.DownloadProgress)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.OK_Button)
         Me.Controls.Add(Me.CheckBox1)
@@ -137,7 +137,7 @@ Partial Class ConfDownaloader
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "ConfDownaloader"
+        Me.Name = "ConfDownloader"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Télécharger un identifiant"
@@ -153,7 +153,7 @@ Partial Class ConfDownaloader
     Friend WithEvents PassText As System.Windows.Forms.TextBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents OK_Button As System.Windows.Forms.Button
-    Friend WithEvents ProgressBaW As System.Windows.Forms.ProgressBar
+    Friend WithEvents DownloadProgress As System.Windows.Forms.ProgressBar
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents Status As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents Button1 As System.Windows.Forms.Button
