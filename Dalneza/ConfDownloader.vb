@@ -96,6 +96,5 @@ Public Class ConfDownloader
 
     Private Sub Quit_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Close()
-        Exit Sub
     End Sub
 End Class

@@ -8,9 +8,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-    'variable infos camera
-
-
     Private Sub CamMu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) 'camera cliquer
         sender.enabled = True
         sender.backgroundimage = PressedTileImage
@@ -52,7 +49,7 @@ Partial Public Class Form1
                 End If
 
             End If
-        ElseIf True Then
+        Else
             Dim cms As New ContextMenuStrip
 
 

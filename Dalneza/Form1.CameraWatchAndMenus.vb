@@ -55,9 +55,9 @@ Partial Public Class Form1
 
     Private Sub Pictures_MouseDown() Handles Me.MouseDown, VideoPanel.MouseDown, Controleur.MouseDown, BtnPanel.MouseDown, VersionLabel.MouseDown ' drag a form borderless
         ReleaseCapture()
-        ' The value 2 is HTCAPTION, so Windows treats the press as a title-bar drag.
+        ' HTCAPTION makes Windows treat the press as a title-bar drag.
         ' ReleaseCapture must come first so the control gives up the mouse.
-        SendMessage(Me.Handle.ToInt32(), WM_NCLBUTTONDOWN, 2, 0)
+        SendMessage(Me.Handle.ToInt32(), WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     ''' <summary>

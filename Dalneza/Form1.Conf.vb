@@ -9,13 +9,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Variables globales"
-
-    'Variables de la conf
-
-
-#End Region
-
     Public Sub Form1_Activated() Handles Me.Activated
         findconf.Hide()
     End Sub
@@ -60,8 +53,7 @@ Partial Public Class Form1
         ' Values longer than this buffer come back truncated.
         RetVal = New StringBuilder(32768)
 
-        Dim total As Integer
-        total = GetPrivateProfileString(Entete, Variable, defaut, RetVal, 32768, File)
+        GetPrivateProfileString(Entete, Variable, defaut, RetVal, 32768, File)
         Return RetVal.ToString()
 
     End Function
@@ -155,10 +147,10 @@ Partial Public Class Form1
                 CamContainer.Width = 73
                 CamContainer.Location = New Point(73, 0)
             ElseIf a = 3 Then
-                CamContainer.Width = CInt((a - 1) * 73)
+                CamContainer.Width = (a - 1) * 73
                 CamContainer.Location = New Point(36, 0)
             Else
-                CamContainer.Width = CInt((a - 1) * 73)
+                CamContainer.Width = (a - 1) * 73
                 CamContainer.Location = New Point(0, 0)
             End If
 

@@ -3,9 +3,6 @@ Imports System.ComponentModel
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "Declaration"
-#End Region
-
     Private Function BuildCamPic(ByVal Type As String, ByVal text As String, ByVal Number As String, ByVal Dispo As Boolean, ByVal Connected As Boolean, ByVal lan As Boolean) As Image
         ' Names longer than 10 characters are cut to 10 so they fit the 69-pixel label. A null
         ' text throws here.

@@ -161,7 +161,7 @@ Partial Public Class Form1
         ' compression=10, priority=quality. A value outside 0 to 4096 matches no band and leaves
         ' resolution and priority empty with fps and compression at 0.
         Dim mediaurl As String = "axrtsp://" & Endpoint(nr) & ":" & RtpPort(nr) & "/axis-media/media.amp?videocodec=h264&resolution=" & frameratevar _
-        & "&videomaxbitrate=" & DebitVideoTrackBar.Value * 1 _
+        & "&videomaxbitrate=" & DebitVideoTrackBar.Value _
         & "&fps=" & framenumber _
         & "&compression=" & compressionvar _
         & "&priority=" & prioritevar _
@@ -281,7 +281,6 @@ Partial Public Class Form1
 
 
     Public Sub CamMouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim hoveredCam As Integer = sender.name.ToString()
         CommandeTip.SetToolTip(sender, "Cliquez pour vous connecter")
     End Sub
 

@@ -37,7 +37,6 @@ Public Class findconf
         End If
     End Sub
     Public Sub PopulateIdentifiant() Handles Search.TextChanged 'PopulateIdentifiant
-        Dim i As Integer
         Dim a As String
 
 
@@ -57,7 +56,6 @@ Public Class findconf
                     IdentifiantList.Items.Add(a.Substring(0, o))
                 End If
             End If
-            i = i + 1
         Next
     End Sub
     Public Sub findconf_VisibleChanged() Handles Me.VisibleChanged

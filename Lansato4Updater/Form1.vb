@@ -97,9 +97,9 @@ Public Class Form1
         If Etape = 1 Then
             Me.Status.Text = "Téléchargement Lansato 5 terminé"
 
-            Dim fz As New ICSharpCode.SharpZipLib.Zip.FastZip
+            Dim fz As New FastZip
 
-            fz.ExtractZip(Application.StartupPath & "\\update.zip", Application.StartupPath, "")
+            fz.ExtractZip(Application.StartupPath & "\update.zip", Application.StartupPath, "")
             File.Delete(Application.StartupPath & "\update.zip")
 
             Quit.Enabled = False
@@ -114,12 +114,12 @@ Public Class Form1
         ElseIf Etape = 2 Then
             Me.Status.Text = "Téléchargement ActiveX terminé"
 
-            Dim fz As New ICSharpCode.SharpZipLib.Zip.FastZip
+            Dim fz As New FastZip
 
             Dim SystemDirectory As String = Space(260)
             Dim Length As Integer = GetSystemDirectory(SystemDirectory, 260)
             SystemDirectory = SystemDirectory.Substring(0, Length)
-            fz.ExtractZip(Application.StartupPath & "\\activex.zip", SystemDirectory, "")
+            fz.ExtractZip(Application.StartupPath & "\activex.zip", SystemDirectory, "")
             File.Delete(Application.StartupPath & "\activex.zip")
 
             Status.Text = "Mise à jour terminée!"
