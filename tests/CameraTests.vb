@@ -1,5 +1,5 @@
 ''' <summary>
-''' The camera jobs (D8-D18, D21-D23), behind the licence: the test fills Form1's per-camera arrays
+''' The camera jobs, behind the licence: the test fills Form1's per-camera arrays
 ''' and adds the tiles as LoadConf's loop does, then raises the controls' events as a user's mouse and
 ''' keys do, against the camera stand-in (cameras 1 and 2 of the sample conf) and the player stand-in.
 ''' </summary>
@@ -88,7 +88,7 @@ Public Class CameraTests
     End Function
 
     <Fact>
-    Public Sub D8_TheWatchFindsTheCamerasUpAndDown()
+    Public Sub TheWatchFindsTheCamerasUpAndDown()
         AddCamera(3, "Parking", "optima", 18097, "relais")
         Dim before As Image = Tile(3).BackgroundImage
         Main.CheckCams()
@@ -101,7 +101,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D9_ATileClickConnectsAndASecondClickDisconnects()
+    Public Sub ATileClickConnectsAndASecondClickDisconnects()
         File.AppendAllText(Path.Combine(Confs, "Alpha_Hall.in5"), "[1]" & vbCrLf & "DebitUpload=100" & vbCrLf)
         ClickOn(Tile(1))
         Assert.Equal(1, Main.CamNr)
@@ -118,7 +118,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D19_WithoutEclairageAutoConnectingSendsNoLight()
+    Public Sub WithoutEclairageAutoConnectingSendsNoLight()
         SetReg("EclairageAuto", "False")
         ClickOn(Tile(1))
         Threading.Thread.Sleep(300)
@@ -126,7 +126,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D11_AHeldButtonOrKeyRepeatsItsFrameUntilReleased()
+    Public Sub AHeldButtonOrKeyRepeatsItsFrameUntilReleased()
         Main.CamNr = 1
         EltavikPtzrTo(1)
         Raise(Main.HautBtn, "OnMouseDown", Press())
@@ -147,7 +147,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D11_AMoveAgainstAServerOutOfReachEndsWithoutEndingTheProgram()
+    Public Sub AMoveAgainstAServerOutOfReachEndsWithoutEndingTheProgram()
         Main.CamNr = 1
         ' A command port where nothing listens.
         Dalneza.EltavikPtzr.SetServ("127.0.0.1", 18098)
@@ -165,7 +165,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D11_RailAutoAndLightSendTheirSingleFrame()
+    Public Sub RailAutoAndLightSendTheirSingleFrame()
         Main.CamNr = 1
         EltavikPtzrTo(1)
         For Each button As Control In {Main.RailGaucheBtn, Main.RailDroiteBtn, Main.RailStopBtn, Main.AutoBtn, Main.AmpouleBtn}
@@ -175,7 +175,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D12_RelaisTogglesOutputOneAndGetportOneReadsItBack()
+    Public Sub RelaisTogglesOutputOneAndGetportOneReadsItBack()
         Main.CamNr = 1
         ClickOn(Main.Relais1Btn)
         Assert.True(Main.PortOne)
@@ -189,7 +189,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D12_PoussoirPulsesAndVisionaLightGoesThroughPortOne()
+    Public Sub PoussoirPulsesAndVisionaLightGoesThroughPortOne()
         Main.CamNr = 2
         ClickOn(Main.Relais1Btn)
         ClickOn(Main.Relais2Btn)
@@ -200,7 +200,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D10_TileMenuDisconnectsWithoutCuttingAndShowsInPiP()
+    Public Sub TileMenuDisconnectsWithoutCuttingAndShowsInPiP()
         ClickOn(Tile(1))
         ClickOn(Tile(2), MouseButtons.Right)
         Assert.Equal(2, Main.ContextMenuCamNr)
@@ -219,7 +219,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D10_CameraInfoShowsTheCameraAndWritesANewMacIntoTheConf()
+    Public Sub CameraInfoShowsTheCameraAndWritesANewMacIntoTheConf()
         SetReg("SALogin", "sa")
         ClickOn(Tile(1), MouseButtons.Right)
         Dim newMac As String = Convert.ToBase64String(Enumerable.Repeat(CByte(7), 32).ToArray())
@@ -240,7 +240,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D13_PerfQualAndTheSliderSetTheBandTheUrlAndRestartTheStream()
+    Public Sub PerfQualAndTheSliderSetTheBandTheUrlAndRestartTheStream()
         ClickOn(Tile(1))
         Assert.Equal(4096, Main.DebitVideoTrackBar.Value)
         ClickOn(Main.Perf)
@@ -260,7 +260,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D14_APhotoIsSavedUnderADatedNumberedName()
+    Public Sub APhotoIsSavedUnderADatedNumberedName()
         ClickOn(Tile(1))
         Raise(Main.Photo, "OnClick", EventArgs.Empty)
         Raise(Main.Photo, "OnClick", EventArgs.Empty)
@@ -274,7 +274,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D15_RecordStartsABlinkingRecordingAndStopsIt()
+    Public Sub RecordStartsABlinkingRecordingAndStopsIt()
         Array.ForEach(Directory.GetFiles(Path.Combine(Application.StartupPath, "Enregistrements"), "Alpha_Hall_*.asf"), Sub(r) File.Delete(r))
         ClickOn(Tile(1))
         Raise(Main.RecVid, "OnClick", EventArgs.Empty)
@@ -291,7 +291,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D16_PlaybackMenuOpensTheRecordingsFolder()
+    Public Sub PlaybackMenuOpensTheRecordingsFolder()
         Dim recording As String = Path.Combine(Application.StartupPath, "Enregistrements", "d16-recording.asf")
         File.WriteAllText(recording, "")
         Dim listed As New List(Of String)
@@ -310,7 +310,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D17_SoundMuteVolumesAndPushToTalkUseTheSoundCamera()
+    Public Sub SoundMuteVolumesAndPushToTalkUseTheSoundCamera()
         Main.SoundFromNr(1) = 2
         ClickOn(Tile(1))
         Assert.Equal("http://127.0.0.1:18084/axis-cgi/audio/receive.cgi", Main.SoundObject.AudioReceiveURL)
@@ -331,7 +331,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D18_FlipFullScreenControlsRatioAndStrip()
+    Public Sub FlipFullScreenControlsRatioAndStrip()
         ClickOn(Tile(1))
         ClickOn(Tile(2), MouseButtons.Right)
         Call_("ShowInPiP")
@@ -360,7 +360,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D18_FlippedTheMainCameraIsStartedAndStoppedThroughItsOwnServer()
+    Public Sub FlippedTheMainCameraIsStartedAndStoppedThroughItsOwnServer()
         ClickOn(Tile(1))
         ClickOn(Tile(2), MouseButtons.Right)
         Call_("ShowInPiP")
@@ -377,7 +377,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D21_HoverShowsEachControlsTooltip()
+    Public Sub HoverShowsEachControlsTooltip()
         For Each pair In {Tuple.Create(Of Control, String)(Main.HautBtn, "Tourelle Haut"), Tuple.Create(Of Control, String)(Main.Perf, "Fluidité"),
                           Tuple.Create(Of Control, String)(Main.SlideRight, "Caméras suivantes"), Tuple.Create(Of Control, String)(Tile(1), "Cliquez pour vous connecter")}
             Raise(pair.Item1, "OnMouseHover", EventArgs.Empty)
@@ -386,7 +386,7 @@ Public Class CameraTests
     End Sub
 
     <Fact>
-    Public Sub D23_AfterASliderFocusGoesBackToTheSteering()
+    Public Sub AfterASliderFocusGoesBackToTheSteering()
         Raise(Main.DebitVideoTrackBar, "OnEnter", EventArgs.Empty)
         Assert.True(Main.ReGetFocusTimer.Enabled)
         Assert.True(PumpUntil(Function() Not Main.ReGetFocusTimer.Enabled, 2))

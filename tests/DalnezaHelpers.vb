@@ -53,7 +53,7 @@ Public Module DalnezaHelpers
     End Function
 
     ''' <summary>
-    ''' Drops the forms without closing them (closing is D20's own test), the registry key and Confs.
+    ''' Drops the forms without closing them (closing has its own test), the registry key and Confs.
     ''' </summary>
     Public Sub ResetDalneza()
         DropForms()

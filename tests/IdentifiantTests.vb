@@ -1,6 +1,6 @@
 
 ''' <summary>
-''' Dalneza's start, identifiants and closing (D1-D7, D20), through Form1 and its dialogs as the
+''' Dalneza's start, identifiants and closing, through Form1 and its dialogs as the
 ''' program joins them, with the conf server stand-in.
 ''' </summary>
 Public Class IdentifiantTests
@@ -18,7 +18,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D1_StartMakesTheFoldersRestoresTheSettingsAndSelectsTheLastIdentifiant()
+    Public Sub StartMakesTheFoldersRestoresTheSettingsAndSelectsTheLastIdentifiant()
         For Each folder As String In {"Enregistrements", "Photos"}
             If Directory.Exists(Path.Combine(Application.StartupPath, folder)) Then Directory.Delete(Path.Combine(Application.StartupPath, folder), True)
         Next
@@ -44,7 +44,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D1_StartWithNoIdentifiantOpensTheDownloader()
+    Public Sub StartWithNoIdentifiantOpensTheDownloader()
         Dim opened As Form = Nothing
         StartDalneza(Sub(f)
                          opened = f
@@ -55,7 +55,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D2_TheBarOpensTheFilteredPopupAndASelectionLoadsTheConf()
+    Public Sub TheBarOpensTheFilteredPopupAndASelectionLoadsTheConf()
         MakeIdentifiant("alpha", "Alpha")
         MakeIdentifiant("beta_hall", "Beta Hall")
         StartDalneza()
@@ -111,7 +111,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D3_DownloadStoresTheIdentifiantUnderItsOwnName()
+    Public Sub DownloadStoresTheIdentifiantUnderItsOwnName()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Serve("gare", "s3cret", "Gare du Nord")
@@ -122,7 +122,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D3_AWrongLoginIsSaidAndStoresNothing()
+    Public Sub AWrongLoginIsSaidAndStoresNothing()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Serve("gare", "s3cret", "Gare du Nord")
@@ -131,7 +131,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D3_AConfServerOutOfReachIsSaidAndStoresNothing()
+    Public Sub AConfServerOutOfReachIsSaidAndStoresNothing()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Serve("gare", "s3cret", "Gare du Nord")
@@ -143,7 +143,7 @@ Public Class IdentifiantTests
     <Theory>
     <InlineData(DialogResult.Yes, "Nom=Gare du Nord")>
     <InlineData(DialogResult.No, "Nom=Old")>
-    Public Sub D3_AnExistingFileIsReplacedOnlyWhenTheUserSaysYes(ByVal replace As DialogResult, ByVal kept As String)
+    Public Sub AnExistingFileIsReplacedOnlyWhenTheUserSaysYes(ByVal replace As DialogResult, ByVal kept As String)
         MakeIdentifiant("Gare_du_Nord", "Old")
         StartDalneza()
         Serve("gare", "s3cret", "Gare du Nord")
@@ -152,7 +152,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D3_HidePasswordTogglesTheMask()
+    Public Sub HidePasswordTogglesTheMask()
         Dim downloader As New Dalneza.ConfDownloader
         downloader.CheckBox1.Checked = True
         Assert.Equal("*"c, downloader.PassText.PasswordChar)
@@ -161,7 +161,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D4_UpdateDownloadsTheCurrentIdentifiantAgain()
+    Public Sub UpdateDownloadsTheCurrentIdentifiantAgain()
         MakeIdentifiant("Gare_du_Nord", "Old")
         StartDalneza()
         Serve("gare", "s3cret", "Gare du Nord")
@@ -181,7 +181,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D5_ImportCopiesTheChosenFileIntoConfsAndLeavesConfsOwnFileWhole()
+    Public Sub ImportCopiesTheChosenFileIntoConfsAndLeavesConfsOwnFileWhole()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Dim chosen As String = Path.Combine(StandInData(), "imported.in5")
@@ -204,7 +204,7 @@ Public Class IdentifiantTests
     <Theory>
     <InlineData(DialogResult.Yes, False)>
     <InlineData(DialogResult.No, True)>
-    Public Sub D6_DeleteRemovesTheSelectedIdentifiantAfterYes(ByVal said As DialogResult, ByVal stays As Boolean)
+    Public Sub DeleteRemovesTheSelectedIdentifiantAfterYes(ByVal said As DialogResult, ByVal stays As Boolean)
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         WithDialog(Sub() Dalneza.My.MyProject.Forms.Form1.SupprimerToolStripMenuItem1.PerformClick(), Sub(f) Answer(f, said))
@@ -212,7 +212,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D7_TheShownListFollowsTheConfsFolder()
+    Public Sub TheShownListFollowsTheConfsFolder()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Dim list = Dalneza.My.MyProject.Forms.findconf.IdentifiantList
@@ -224,7 +224,7 @@ Public Class IdentifiantTests
     End Sub
 
     <Fact>
-    Public Sub D20_ClosingSavesTheStateAndVirtualizeWipesTheConfs()
+    Public Sub ClosingSavesTheStateAndVirtualizeWipesTheConfs()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Dim main = Dalneza.My.MyProject.Forms.Form1

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The star menu and the light button's menu (D19), through their items as the program joins them.
+''' The star menu and the light button's menu, through their items as the program joins them.
 ''' </summary>
 Public Class StarMenuTests
     Implements IDisposable
@@ -19,7 +19,7 @@ Public Class StarMenuTests
     End Property
 
     <Fact>
-    Public Sub D19_AutoconnectAndSaveStateSelectTheSavedIdentifiantAtTheNextStart()
+    Public Sub AutoconnectAndSaveStateSelectTheSavedIdentifiantAtTheNextStart()
         MakeIdentifiant("alpha", "Alpha")
         MakeIdentifiant("beta", "Beta")
         StartDalneza()
@@ -42,7 +42,7 @@ Public Class StarMenuTests
     End Sub
 
     <Fact>
-    Public Sub D18_D19_ThePanelsButtonsLieWithinTheWindow()
+    Public Sub ThePanelsButtonsLieWithinTheWindow()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         For Each button As Control In {Main.MenuEtoile, Main.AutoBtn, Main.AmpouleBtn, Main.ParlerBtn, Main.Diag_btn}
@@ -51,7 +51,7 @@ Public Class StarMenuTests
     End Sub
 
     <Fact>
-    Public Sub D19_EclairageAutoTogglesTheSavedSettingTheLightButtonShows()
+    Public Sub EclairageAutoTogglesTheSavedSettingTheLightButtonShows()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Raise(Main.AmpouleBtn, "OnMouseUp", Press(MouseButtons.Right))
@@ -64,7 +64,7 @@ Public Class StarMenuTests
     End Sub
 
     <Fact>
-    Public Sub D19_ConfigurationEditsTheSettingsAndShowsEditerLaConfWithTheSALogin()
+    Public Sub ConfigurationEditsTheSettingsAndShowsEditerLaConfWithTheSALogin()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Assert.False(Main.AfficherLaConfToolStripMenuItem.Available)
@@ -84,7 +84,7 @@ Public Class StarMenuTests
     End Sub
 
     <Fact>
-    Public Sub D19_MiseAJourDalnezaStartsTheUpdaterBesideIt()
+    Public Sub MiseAJourDalnezaStartsTheUpdaterBesideIt()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Main.MiseÀJourToolStripMenuItem.PerformClick()
@@ -111,7 +111,7 @@ Public Class StarMenuTests
     End Function
 
     <Fact>
-    Public Sub D19_DiagnosticPingsTheNetworkOfTheSetting()
+    Public Sub DiagnosticPingsTheNetworkOfTheSetting()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         SetReg("ReseauLocal", "127.0.0.")
@@ -129,7 +129,7 @@ Public Class StarMenuTests
     End Sub
 
     <Fact>
-    Public Sub D19_UpnpMapsTheThreePortsOfTheLanServers()
+    Public Sub UpnpMapsTheThreePortsOfTheLanServers()
         MakeIdentifiant("alpha", "Alpha")
         StartDalneza()
         Main.Lan(1) = True

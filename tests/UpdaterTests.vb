@@ -1,7 +1,7 @@
 Imports Lansato4Updater
 
 ''' <summary>
-''' The updater (U1, U2) against the update server stand-in, through its Form1 as the program runs
+''' The updater against the update server stand-in, through its Form1 as the program runs
 ''' it: Load, the "Installer !" button and the download events.
 ''' </summary>
 Public Class UpdaterTests
@@ -23,7 +23,7 @@ Public Class UpdaterTests
     <InlineData("5.0.0.0", "Dalneza est à jour!")>
     <InlineData("1.0.0.0", "Votre version est supérieure... Veinard!")>
     <InlineData(Nothing, "Problème critique / Pas d'internet...")>
-    Public Sub U1_StartShowsBothVersionsAndTheirStatus(ByVal offered As String, ByVal status As String)
+    Public Sub StartShowsBothVersionsAndTheirStatus(ByVal offered As String, ByVal status As String)
         Using updater As Form1 = Started(offered)
             Assert.Equal(FileVersionInfo.GetVersionInfo(Path.Combine(Application.StartupPath, "Lansato 5.exe")).FileVersion, updater.verinst.Text)
             Assert.Equal("5.0.0.0", updater.verinst.Text)
@@ -37,7 +37,7 @@ Public Class UpdaterTests
     <InlineData("5.0.0.0", False)>
     <InlineData(Nothing, False)>
     <InlineData("9.0.0.0", True)>
-    Public Sub U1_QuitsByItselfWhenTheInstallerRunsAndNothingIsToDo(ByVal offered As String, ByVal stays As Boolean)
+    Public Sub QuitsByItselfWhenTheInstallerRunsAndNothingIsToDo(ByVal offered As String, ByVal stays As Boolean)
         Dim installer As String = Path.Combine(StandInData(), "dalneza_inst_fr")
         File.Copy("/bin/sleep", installer, True)
         Using running As Process = Process.Start(installer, "30")
@@ -54,7 +54,7 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
-    Public Sub U2_InstallUnpacksBothZipsAndShowsTheNewVersion()
+    Public Sub InstallUnpacksBothZipsAndShowsTheNewVersion()
         Dim made As String = Path.Combine(StandInData(), "zips")
         Directory.CreateDirectory(Path.Combine(made, "update"))
         Directory.CreateDirectory(Path.Combine(made, "activex"))
@@ -95,7 +95,7 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
-    Public Sub U2_AFailedDownloadInstallsNothingAndGivesTheButtonsBack()
+    Public Sub AFailedDownloadInstallsNothingAndGivesTheButtonsBack()
         File.Delete(Path.Combine(Served, "update.zip"))
         Using updater As Form1 = Started("9.0.0.0")
             updater.install.PerformClick()
@@ -107,7 +107,7 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
-    Public Sub U2_InstallIsRefusedWhileDalnezaRuns()
+    Public Sub InstallIsRefusedWhileDalnezaRuns()
         ' A process named "Lansato 5", as Windows names Dalneza's (Mono lists it as mono-sgen).
         Dim named As String = Path.Combine(StandInData(), "Lansato 5")
         File.Copy("/bin/sleep", named, True)
