@@ -233,7 +233,7 @@ Partial Public Class Form1
         End If
         Application.Exit()
     End Sub
-    Public Sub RecBlinkInverter() Handles RecBlink.Tick ' blinking real quick and aware (2 states), and toogles faststud effect rec_blink
+    Public Sub RecBlinkInverter() Handles RecBlink.Tick
         ' The interval alternates between 1000 and 1001 only to remember which image is shown; the
         ' 1 ms difference marks the state.
         If RecBlink.Interval = 1000 Then
@@ -280,7 +280,7 @@ Partial Public Class Form1
 
             AxisServ.StartRecord(LoadReg("DossierEnreg", Application.StartupPath & "\Enregistrements") & "\" & findconf.IdentifiantList.SelectedItem & "_" & Now.Year & "_" & Mois & "_" & Jour & "-" & Heure & "h" & Minute & ".asf") ' start recording
             ' Starting from 1000 makes the first tick show rec_blink.
-            RecBlink.Interval = 1000 ' fasstud effect
+            RecBlink.Interval = 1000
             RecBlink.Start()
         End If
     End Sub

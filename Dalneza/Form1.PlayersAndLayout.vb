@@ -255,14 +255,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub AxisServ_Created() Handles Me.Load
+    Private Sub RestoreSound() Handles Me.Load
         ' CInt throws if the stored volume is not numeric.
         VolumeTrackBar.Value = CInt(LoadReg("Volume", "30"))
         SoundObject.AudioTransmitVolume = 0
         VolumeMicTrackBar.Value = CInt(LoadReg("VolumeMic", "30"))
         SetMute(CBool(LoadReg("Mute", "False")))
     End Sub
-    Private Sub AxisServPip_Created() Handles Me.Load
+    Private Sub MutePiPTransmit() Handles Me.Load
         ' The picture-in-picture player never transmits audio.
         AxisServPip.AudioTransmitMute = True
     End Sub

@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' Key release ends the motion that key press started. Each halt sits in its own Try, so a
     ''' failed camera request never stops the button image being restored.
     ''' </summary>
-    Private Sub MeKeyMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub MeKeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         IsKeyDown = False
         Select Case e.KeyCode
             Case Keys.Right, Keys.NumPad6
@@ -110,7 +110,7 @@ Partial Public Class Form1
     ''' at CIF; from 512 up the stream favours quality.
     ''' </summary>
     Public Function SynthMediaURl(ByVal nr As Integer) As String
-        Dim frameratevar As String = ""
+        Dim resolutionvar As String = ""
         Dim framenumber As Integer
         Dim compressionvar As Integer
         Dim prioritevar As String = ""
@@ -120,37 +120,37 @@ Partial Public Class Form1
         ' settings.
         Select Case DebitVideoTrackBar.Value
             Case 0 To 63
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 80
                 framenumber = 5
                 prioritevar = "framerate"
             Case 64 To 127
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 40
                 framenumber = 5
                 prioritevar = "framerate"
             Case 128 To 255
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 30
                 framenumber = 5
                 prioritevar = "framerate"
             Case 256 To 511
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 20
                 framenumber = 5
                 prioritevar = "framerate"
             Case 512 To 1023
-                frameratevar = "2CIF"
+                resolutionvar = "2CIF"
                 compressionvar = 10
                 framenumber = 12
                 prioritevar = "quality"
             Case 1024 To 3071
-                frameratevar = "2CIF"
+                resolutionvar = "2CIF"
                 compressionvar = 0
                 framenumber = 25
                 prioritevar = "quality"
             Case 3072 To 4096
-                frameratevar = "4CIF"
+                resolutionvar = "4CIF"
                 compressionvar = 0
                 framenumber = 25
                 prioritevar = "quality"
@@ -160,7 +160,7 @@ Partial Public Class Form1
         ' Example: slider at 700 gives resolution=2CIF, videomaxbitrate=700, fps=12,
         ' compression=10, priority=quality. A value outside 0 to 4096 matches no band and leaves
         ' resolution and priority empty with fps and compression at 0.
-        Dim mediaurl As String = "axrtsp://" & Endpoint(nr) & ":" & RtpPort(nr) & "/axis-media/media.amp?videocodec=h264&resolution=" & frameratevar _
+        Dim mediaurl As String = "axrtsp://" & Endpoint(nr) & ":" & RtpPort(nr) & "/axis-media/media.amp?videocodec=h264&resolution=" & resolutionvar _
         & "&videomaxbitrate=" & DebitVideoTrackBar.Value _
         & "&fps=" & framenumber _
         & "&compression=" & compressionvar _
@@ -175,62 +175,62 @@ Partial Public Class Form1
 
     Private Sub DebitVideoTrackBar_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles DebitVideoTrackBar.ValueChanged
         Dim framenumber As Integer
-        Dim frameratevar As String = ""
+        Dim resolutionvar As String = ""
         Dim compressionvar As Integer
         Dim prioritevar As String = ""
 
         Select Case DebitVideoTrackBar.Value
             Case 0 To 63
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 80
                 framenumber = 5
                 prioritevar = "framerate"
                 QualInfo.Text = "Numeris"
             Case 64 To 127
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 40
                 framenumber = 5
                 prioritevar = "framerate"
                 QualInfo.Text = "Satellite"
             Case 128 To 255
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 30
                 framenumber = 5
                 prioritevar = "framerate"
                 QualInfo.Text = "Wimax"
             Case 256 To 511
-                frameratevar = "CIF"
+                resolutionvar = "CIF"
                 compressionvar = 20
                 framenumber = 5
                 prioritevar = "framerate"
                 QualInfo.Text = "ReADSL"
             Case 512 To 1023
-                frameratevar = "2CIF"
+                resolutionvar = "2CIF"
                 compressionvar = 10
                 framenumber = 12
                 prioritevar = "quality"
                 QualInfo.Text = "ADSL"
             Case 1024 To 3071
-                frameratevar = "2CIF"
+                resolutionvar = "2CIF"
                 compressionvar = 0
                 framenumber = 25
                 prioritevar = "quality"
                 QualInfo.Text = "LOCAL"
             Case 3072 To 4095
-                frameratevar = "4CIF"
+                resolutionvar = "4CIF"
                 compressionvar = 0
                 framenumber = 25
                 prioritevar = "quality"
                 QualInfo.Text = "LOCAL HD"
             Case 4096
-                frameratevar = "4CIF"
+                resolutionvar = "4CIF"
                 compressionvar = 0
                 framenumber = 25
                 prioritevar = "quality"
                 QualInfo.Text = "MAX"
         End Select
 
-        CommandeTip.SetToolTip(DebitVideoTrackBar, "Resolution: " & frameratevar & " / Debit Video: " & DebitVideoTrackBar.Value & " kbs / Compression:" & compressionvar & " / Ips: " & framenumber)
+        CommandeTip.SetToolTip(DebitVideoTrackBar, "Resolution: " & resolutionvar & " / Debit Video: " & DebitVideoTrackBar.Value & " kbs / Compression:" & compressionvar & " / Ips: " & framenumber)
 
 
         ' The URL and credentials are set with AutoStart off, so changing them does not start

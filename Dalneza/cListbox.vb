@@ -21,7 +21,7 @@ Public Class cListbox
                 Dim hdc As IntPtr = g1.GetHdc()
                 ' WM_PRINT with PRF_CHILDREN + PRF_CLIENT + PRF_ERASEBKGND + PRF_NONCLIENT
                 SendMessage(Handle, &H317, hdc, _
-                CStr(30))
+                30)
 
                 ' use a new graphics and place the current image
                 ' of the list box in it

@@ -11,7 +11,7 @@ Public Class ctextbox
             Dim DrawBox As New Bitmap(Me.ClientRectangle.Width, Me.ClientRectangle.Height)
             Dim DrawObj As Graphics = Me.CreateGraphics()
             Dim DrawDC As IntPtr = DrawObj.GetHdc()
-            SendMessage(Me.Handle, &H317, CInt(DrawDC), 30)
+            SendMessage(Me.Handle, &H317, DrawDC, 30)
             Dim BoxObj As Graphics = Graphics.FromImage(DrawBox)
             Dim BoxDC As IntPtr = BoxObj.GetHdc()
             BitBlt(BoxDC, Me.ClientRectangle.X, Me.ClientRectangle.Y, Me.ClientRectangle.Width, Me.ClientRectangle.Height, DrawDC, 0, 0, &HCC0020)
