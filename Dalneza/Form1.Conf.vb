@@ -80,7 +80,6 @@ Partial Public Class Form1
         For Each oldTile As Control In CamContainer.Controls.Cast(Of Control)().ToList()
             oldTile.Dispose()
         Next
-        CamContainer.Controls.Clear()
 
 
         Dim FileName As String, a As Integer
